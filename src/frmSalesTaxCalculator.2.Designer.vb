@@ -1,0 +1,54 @@
+Partial Class frmSalesTaxCalculator
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents UiGroupBox1 As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents grdSalesTaxCalculator As Janus.Windows.GridEX.GridEX
+    Friend WithEvents cmdClear As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClose As Janus.Windows.EditControls.UIButton
+    Friend WithEvents grdTotal As Janus.Windows.GridEX.GridEX
+    Friend WithEvents chkDecimal As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents cmdClear1 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClear5 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClear4 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClear3 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClear2 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdClearAll As Janus.Windows.EditControls.UIButton
+    Friend WithEvents tabCalculator As Janus.Windows.UI.Tab.UITab
+    Friend WithEvents UiTabPage1 As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents UiTabPage2 As Janus.Windows.UI.Tab.UITabPage
+    Friend WithEvents grdGrossSales As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdTotalGrossSales As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdAmount As Janus.Windows.GridEX.GridEX
+    Friend WithEvents cmdHelp As Janus.Windows.EditControls.UIButton
+    Friend WithEvents fraHelp As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents cmdHelpClose As Janus.Windows.EditControls.UIButton
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents chkFuelSales As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents btnOK As Janus.Windows.EditControls.UIButton
+    Friend WithEvents grdTotalSalesandUse As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdTotalPurchases As Janus.Windows.GridEX.GridEX
+    Friend WithEvents UiButton1 As Janus.Windows.EditControls.UIButton
+    Friend WithEvents grdPrint As Janus.Windows.GridEX.GridEX
+    Friend WithEvents txt_Other As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtHelp As System.Windows.Forms.RichTextBox
+    Friend WithEvents cbPeriod As Janus.Windows.EditControls.UIComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents grdPrint_new As Janus.Windows.GridEX.GridEX
+    Friend WithEvents btnGallons As Janus.Windows.EditControls.UIButton
+    Friend WithEvents chkExcluded As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents cmdHelpTranfer As Janus.Windows.EditControls.UIButton
+    Friend WithEvents fraHelpTranfer As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents cmdCloseHelpTranfer As Janus.Windows.EditControls.UIButton
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents fraVending As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents grdVending3 As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdVending2 As Janus.Windows.GridEX.GridEX
+    Friend WithEvents grdVending1 As Janus.Windows.GridEX.GridEX
+    Friend WithEvents cmdVendingClose As Janus.Windows.EditControls.UIButton
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents cmdVending As Janus.Windows.EditControls.UIButton
+End Class
