@@ -1,0 +1,40 @@
+''' <summary>
+''' One client, as its CLIENT row holds it.
+''' </summary>
+Public Class CClient
+    Public CLIENT_ID As String
+    Public TAX_FORM As String
+    Public IS_SINGLE As String
+    Public FILING_TYPE As String
+
+    Public Sub New(ByVal oRow As DataRow)
+        CLIENT_ID = oRow("CLIENT_ID") & ""
+        TAX_FORM = oRow("TAX_FORM") & ""
+        IS_SINGLE = oRow("IS_SINGLE") & ""
+        FILING_TYPE = oRow("FILING_TYPE") & ""
+    End Sub
+End Class
+
+''' <summary>
+''' The clients of the data file. Taking a client by its id makes it the current one.
+''' </summary>
+Public Class CClients
+    Private ReadOnly oDBTools As CDBTools
+    Public CurrentClientID As String
+
+    Public Sub New(ByVal DBTools As CDBTools)
+        oDBTools = DBTools
+    End Sub
+
+    Default Public ReadOnly Property Item(ByVal ClientID As Object) As CClient
+        Get
+            Dim oCommand As New Jet.JetCommand("select * from CLIENT where CLIENT_ID=@id", oDBTools.Connection)
+            oCommand.Parameters.AddWithValue("@id", ClientID)
+            Dim dt As New DataTable
+            Call New Jet.JetDataAdapter(oCommand).Fill(dt)
+            If dt.Rows.Count = 0 Then Return Nothing
+            CurrentClientID = dt.Rows(0)("CLIENT_ID") & ""
+            Return New CClient(dt.Rows(0))
+        End Get
+    End Property
+End Class
