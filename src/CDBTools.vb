@@ -27,7 +27,8 @@ Public Class CDBTools
         Dim ds As New DataSet
         Dim sSQL As String = "select " & IIf(sFields.Trim = "", "*", sFields) & " from " & sFrom
         If sWhere.Trim <> "" Then sSQL &= " where " & sWhere
-        Call New Jet.JetDataAdapter(sSQL, Connection).Fill(ds)
+        ' The table is named for what it is taken from, so a grid can bind to ds by "COUNTY".
+        Call New Jet.JetDataAdapter(sSQL, Connection).Fill(ds.Tables.Add(sFrom))
         Return ds
     End Function
 
