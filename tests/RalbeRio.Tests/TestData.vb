@@ -15,3 +15,18 @@ Public Module TestData
         Return RalbeRio.My.MyProject.Forms.MainForm
     End Function
 End Module
+
+Public Module PdfFields
+    ''' <summary>The AcroForm fields of a saved PDF, by name.</summary>
+    Public Function ReadPdfFields(ByVal sFileName As String) As Dictionary(Of String, String)
+        Dim oFields As New Dictionary(Of String, String)
+        Dim doc As PdfSharp.Pdf.PdfDocument = PdfSharp.Pdf.IO.PdfReader.Open(sFileName.Replace("\", "/"), PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+        Dim aFields As PdfSharp.Pdf.PdfArray = doc.Internals.Catalog.Elements.GetDictionary("/AcroForm").Elements.GetArray("/Fields")
+        For i As Integer = 0 To aFields.Elements.Count - 1
+            Dim oField As PdfSharp.Pdf.PdfDictionary = aFields.Elements.GetDictionary(i)
+            oFields(oField.Elements.GetString("/T")) = oField.Elements.GetString("/V")
+        Next
+        oFields("PageCount") = doc.PageCount
+        Return oFields
+    End Function
+End Module
