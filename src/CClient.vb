@@ -28,13 +28,10 @@ Public Class CClients
 
     Default Public ReadOnly Property Item(ByVal ClientID As Object) As CClient
         Get
-            Dim oCommand As New Jet.JetCommand("select * from CLIENT where CLIENT_ID=@id", oDBTools.Connection)
-            oCommand.Parameters.AddWithValue("@id", ClientID)
-            Dim dt As New DataTable
-            Call New Jet.JetDataAdapter(oCommand).Fill(dt)
-            If dt.Rows.Count = 0 Then Return Nothing
-            CurrentClientID = dt.Rows(0)("CLIENT_ID") & ""
-            Return New CClient(dt.Rows(0))
+            Dim oRow As DataRow = oDBTools.LoadToDataRow("CLIENT", "*", "CLIENT_ID=@p0", ClientID)
+            If oRow Is Nothing Then Return Nothing
+            CurrentClientID = oRow("CLIENT_ID") & ""
+            Return New CClient(oRow)
         End Get
     End Property
 End Class

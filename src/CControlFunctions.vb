@@ -5,9 +5,14 @@
 ''' </summary>
 Public Class CControlFunctions
 
+    ''' <summary>
+    ''' Breadth first, so where two controls name one column, the one nearer the container holds it.
+    ''' </summary>
     Public Shared Function GetBoundControls(ByVal oContainer As Control, ByVal sTable As String) As Dictionary(Of String, Control)
         Dim oControls As New Dictionary(Of String, Control)
-        For Each oControl As Control In oContainer.Controls
+        Dim oQueue As New Queue(Of Control)(oContainer.Controls.Cast(Of Control))
+        While oQueue.Count > 0
+            Dim oControl As Control = oQueue.Dequeue()
             For Each sPrefix As String In New String() {"TXT_", "MSK_", "CHK_"}
                 Dim sName As String = oControl.Name.ToUpper
                 If sName.StartsWith(sPrefix & sTable.ToUpper & "_") Then
@@ -15,10 +20,10 @@ Public Class CControlFunctions
                     If Not oControls.ContainsKey(sName) Then oControls.Add(sName, oControl)
                 End If
             Next
-            For Each oChild As KeyValuePair(Of String, Control) In GetBoundControls(oControl, sTable)
-                If Not oControls.ContainsKey(oChild.Key) Then oControls.Add(oChild.Key, oChild.Value)
+            For Each oChild As Control In oControl.Controls
+                oQueue.Enqueue(oChild)
             Next
-        Next
+        End While
         Return oControls
     End Function
 

@@ -23,17 +23,22 @@ Public Class CDBTools
     End Sub
 
 #Region "SQL"
-    Public Function LoadToDataset(ByVal sFrom As String, ByVal sFields As String, ByVal sWhere As String) As DataSet
+    ''' <summary>aValues are the values of the parameters @p0, @p1, ... that sWhere names.</summary>
+    Public Function LoadToDataset(ByVal sFrom As String, ByVal sFields As String, ByVal sWhere As String, ByVal ParamArray aValues() As Object) As DataSet
         Dim ds As New DataSet
         Dim sSQL As String = "select " & IIf(sFields.Trim = "", "*", sFields) & " from " & sFrom
         If sWhere.Trim <> "" Then sSQL &= " where " & sWhere
+        Dim oCommand As New Jet.JetCommand(sSQL, Connection)
+        For i As Integer = 0 To aValues.Length - 1
+            oCommand.Parameters.AddWithValue("@p" & i, aValues(i))
+        Next
         ' The table is named for what it is taken from, so a grid can bind to ds by "COUNTY".
-        Call New Jet.JetDataAdapter(sSQL, Connection).Fill(ds.Tables.Add(sFrom))
+        Call New Jet.JetDataAdapter(oCommand).Fill(ds.Tables.Add(sFrom))
         Return ds
     End Function
 
-    Public Function LoadToDataRow(ByVal sFrom As String, ByVal sFields As String, ByVal sWhere As String) As DataRow
-        Dim dt As DataTable = LoadToDataset(sFrom, sFields, sWhere).Tables(0)
+    Public Function LoadToDataRow(ByVal sFrom As String, ByVal sFields As String, ByVal sWhere As String, ByVal ParamArray aValues() As Object) As DataRow
+        Dim dt As DataTable = LoadToDataset(sFrom, sFields, sWhere, aValues).Tables(0)
         If dt.Rows.Count = 0 Then Return Nothing
         Return dt.Rows(0)
     End Function
@@ -53,12 +58,13 @@ Public Class CDBTools
 
 #Region "Binding by name"
     ''' <summary>
-    ''' One CTable for each container and table, made on first use and kept, so the values read by
-    ''' SelectData stay for HasChange, InsertData and UpdateData.
+    ''' One CTable for each container and table, made on first use and kept while the container
+    ''' holds the same controls, so the values read by SelectData stay for HasChange, InsertData
+    ''' and UpdateData.
     ''' </summary>
     Public Function Tables(ByVal oContainer As Control, ByVal sTable As String) As CTable
         Dim sKey As String = oContainer.GetHashCode() & "|" & sTable.ToUpper
-        If Not oTables.ContainsKey(sKey) Then
+        If Not oTables.ContainsKey(sKey) OrElse Not oTables(sKey).HasControls(CControlFunctions.GetBoundControls(oContainer, sTable)) Then
             Dim aColumns As New List(Of String)
             For Each oRow As DataRow In LoadToDataset("pragma_table_info('" & sTable & "')", "name", "").Tables(0).Rows
                 aColumns.Add(oRow("name").ToString)
@@ -72,9 +78,9 @@ Public Class CDBTools
     ''' Reads the first row that sWhere selects into the table's fields and controls; with no row,
     ''' both are emptied.
     ''' </summary>
-    Public Sub SelectData(ByVal oContainer As Control, ByVal sTable As String, ByVal sWhere As String)
+    Public Sub SelectData(ByVal oContainer As Control, ByVal sTable As String, ByVal sWhere As String, ByVal ParamArray aValues() As Object)
         Dim oTable As CTable = Tables(oContainer, sTable)
-        Dim oRow As DataRow = LoadToDataRow(sTable, "*", sWhere)
+        Dim oRow As DataRow = LoadToDataRow(sTable, "*", sWhere, aValues)
         For Each oField As CTable.CField In oTable.Fields
             oField.Load(If(oRow Is Nothing, "", oRow(oField.Name) & ""))
         Next

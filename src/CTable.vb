@@ -4,9 +4,10 @@
 ''' </summary>
 Public Class CTable
     Public ReadOnly Fields As New List(Of CField)
+    Private ReadOnly oControls As Dictionary(Of String, Control)
 
     Public Sub New(ByVal oContainer As Control, ByVal sTable As String, ByVal aColumns As List(Of String))
-        Dim oControls As Dictionary(Of String, Control) = CControlFunctions.GetBoundControls(oContainer, sTable)
+        oControls = CControlFunctions.GetBoundControls(oContainer, sTable)
         For Each sColumn As String In aColumns
             Fields.Add(New CField(sColumn, If(oControls.ContainsKey(sColumn.ToUpper), oControls(sColumn.ToUpper), Nothing)))
         Next
@@ -17,6 +18,10 @@ Public Class CTable
             Return Fields.Find(Function(f) String.Compare(f.Name, sColumn, True) = 0)
         End Get
     End Property
+
+    Public Function HasControls(ByVal oOthers As Dictionary(Of String, Control)) As Boolean
+        Return oOthers.Count = oControls.Count AndAlso oOthers.All(Function(c) oControls.ContainsKey(c.Key) AndAlso oControls(c.Key) Is c.Value)
+    End Function
 
     Public Sub ResetValueOfControl(ByVal sValue As String)
         For Each oField As CField In Fields

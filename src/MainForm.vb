@@ -15,7 +15,7 @@ Public Class MainForm
 
     ''' <summary>The QUARTER_ID that the PERIOD row of a period holds.</summary>
     Public Shared Function GetQUARTER_ID(ByVal Period As String) As String
-        Dim oRow As DataRow = My.Forms.MainForm.oDBTools.LoadToDataRow("PERIOD", "QUARTER_ID", "PERIOD_ID='" & Replace(Period & "", "'", "''") & "'")
+        Dim oRow As DataRow = My.Forms.MainForm.oDBTools.LoadToDataRow("PERIOD", "QUARTER_ID", "PERIOD_ID=@p0", Period & "")
         Return If(oRow Is Nothing, "", oRow(0) & "")
     End Function
 
@@ -29,7 +29,11 @@ Public Class MainForm
     End Sub
 
     Private Sub cmdWorksheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWorksheet.Click
-        Throw New NotImplementedException("issue 5")
+        If lstClient.SelectedValue Is Nothing Or lstPeriod.SelectedValue Is Nothing Then Exit Sub
+        Worksheet.oClient = oClients(lstClient.SelectedValue)
+        Worksheet.Period = lstPeriod.SelectedValue
+        Worksheet.ShowDialog()
+        Worksheet.Dispose()
     End Sub
 
     Private Sub cmdCalculator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculator.Click

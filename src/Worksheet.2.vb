@@ -183,7 +183,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 #End Region
-    Private Sub GEXSchB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchB_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GEXSchB.Click
         ' Clicking column 0 turns editing on and re-totals. Any other column copies the row's code
         ' and amount into the entry fields.
         If (GEXSchB.Col = 0) Then
@@ -197,7 +197,7 @@ Partial Public Class Worksheet
     ''' <summary>
     ''' Editing is turned off again as soon as the current cell changes.
     ''' </summary>
-    Private Sub GEXSchB_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchB_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GEXSchB.CurrentCellChanged
         GEXSchB.AllowEdit = InheritableBoolean.False
     End Sub
     Private Sub LoadComboCode()
@@ -205,7 +205,7 @@ Partial Public Class Worksheet
         CType(cmbCode.DropDownList(), Janus.Windows.GridEX.GridEX).SetDataBinding(dsCOUNTY, "COUNTY")
     End Sub
 
-    Private Sub cmdCounty_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdCounty_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCounty.Click
         ' Nothing happens unless both the code and the amount are filled in.
         If txtAmount.Text = "" Or cmbCode.Text = "" Then Exit Sub
         ''Update changed to GridView SCHB
@@ -464,7 +464,7 @@ Partial Public Class Worksheet
     End Sub
 
 
-    Private Sub GEXSchT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchT1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GEXSchT1.Click
         Dim aRow As Janus.Windows.GridEX.GridEXRow = GEXSchT1.CurrentRow
         ' Column 1 is editable only on row 15, the state tax rate row. Columns 2 and up are
         ' editable on every row. Editing is turned off again when the current cell changes.
@@ -473,7 +473,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub GEXSchT1_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchT1_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GEXSchT1.CurrentCellChanged
         GEXSchT1.AllowEdit = InheritableBoolean.False
     End Sub
 

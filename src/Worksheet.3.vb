@@ -8,7 +8,7 @@ Partial Public Class Worksheet
     Public Shared WorkSheetSalesTax1 As WorkSheetSalesTax1
     Public Shared WorkSheetSalesTax2 As WorkSheetSalesTax2
 
-    Private Sub GEXSchT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GEXSchT2.Click
         Dim currRow = GEXSchT1.CurrentRow
 
         If GEXSchT2.Col >= 2 Or (GEXSchT1.Col = 1 And GEXSchT1.Row = 6) Then
@@ -16,11 +16,11 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub GEXSchT2_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GEXSchT2_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GEXSchT2.CurrentCellChanged
         GEXSchT2.AllowEdit = InheritableBoolean.False
     End Sub
 
-    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
         If MsgBox("Are you sure you want to clear tax return of " & Period & " and its all contents ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "California Sales and Use Tax System 2015") = MsgBoxResult.Yes Then
             If strTAX_RETURN_ID <> "" Then oDBTools.UpdateSQL("delete from TAXRETURN where TAX_RETURN_ID=" & strTAX_RETURN_ID)
             LoadWorkSheet()
@@ -32,7 +32,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub cmbNextClient_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbNextClient_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbNextClient.TextChanged
         If bLoaded Then
             oClient = MainForm.oClients(cmbNextClient.SelectedValue)
             LoadWorkSheet()
@@ -66,7 +66,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub chkLastPeriodSaleTax_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkLastPeriodSaleTax_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLastPeriodSaleTax.CheckedChanged
 
         If chkLastPeriodSaleTax.Checked Then
             LoadLastPeriodSaleTax()
@@ -106,7 +106,7 @@ Partial Public Class Worksheet
 
     End Function
 
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         WorkSheetSalesTax2.chkCalcFrom12_2_1.Checked = False
 
         If HasChanged() Then
@@ -201,7 +201,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub GEXDistrictTax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub GEXDistrictTax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GEXDistrictTax.Click
         If (GEXDistrictTax.Col = 0) Then
             GEXDistrictTax.AllowEdit = InheritableBoolean.True
         Else
@@ -213,7 +213,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub GEXDistrictTax_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GEXDistrictTax_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles GEXDistrictTax.CurrentCellChanged
         GEXDistrictTax.AllowEdit = InheritableBoolean.False
     End Sub
 
@@ -286,7 +286,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub cmbLocation_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbLocation_SelectedItemChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectedItemChanged
         If bLoaded Then LoadSaleTax()
     End Sub
 

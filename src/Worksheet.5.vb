@@ -6,7 +6,7 @@ Imports RalbeRio.Calculator
 Partial Public Class Worksheet
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         ' Cancel leaves the form open and isCalcLoad unchanged. Yes saves before closing so the
         ' save sees the current fields.
         If HasChanged() Then
@@ -26,7 +26,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub cmbLocation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbLocation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbLocation.SelectedIndexChanged
         ' Selection changes are ignored until bLoaded is set.
         If bLoaded Then
             ' The check box is cleared before LoadSaleTax reloads figures for the new location.
@@ -63,7 +63,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub UiButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UiButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculator.Click
         Dim tWnd As Integer
 
         tWnd = FindWindow(vbNullString, "Calculator")

@@ -146,7 +146,7 @@ Partial Public Class Worksheet
     ''' <summary>
     ''' Saving before reloading keeps unsaved edits from being lost.
     ''' </summary>
-    Private Sub cmbLocation_DropDown(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbLocation_DropDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLocation.DropDown
 
         If HasChanged() Then
             SaveWorkSheet()
@@ -154,7 +154,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub Worksheet_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Worksheet_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         If btn_salesTaxCalc.Enabled Then
             WorkSheetSalesTax2.txt_SALETAX_LINE_1.ReadOnly = True
             WorkSheetSalesTax2.txt_SALETAX_LINE_2.ReadOnly = True
@@ -192,7 +192,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub TabWorkSheet_SelectedTabChanged(ByVal sender As System.Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs)
+    Private Sub TabWorkSheet_SelectedTabChanged(ByVal sender As System.Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles TabWorkSheet.SelectedTabChanged
         If TabWorkSheet.SelectedIndex = 5 Then
             If isCalcLoad Then
 

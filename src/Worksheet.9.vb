@@ -48,7 +48,7 @@ Partial Public Class Worksheet
         Return CDbl(oCalculator("f17"))
     End Function
 
-    Private Sub chkEnterOnSalesTaxCalc_Click(sender As Object, e As EventArgs)
+    Private Sub chkEnterOnSalesTaxCalc_Click(sender As Object, e As EventArgs) Handles chkEnterOnSalesTaxCalc.Click
         ' When there are extra districts, tab 3 is visible or the period is fiscal year, the
         ' button stays disabled whatever the box shows, and the preference is not saved.
         If bMoreDistrict Or TabWorkSheet.TabPages(3).TabVisible Or Period = "FiscalYear" Then
@@ -64,15 +64,15 @@ Partial Public Class Worksheet
         Worksheet_Shown(sender, e)
     End Sub
 
-    Private Sub cmdHelpEnterData_Click(sender As Object, e As EventArgs)
+    Private Sub cmdHelpEnterData_Click(sender As Object, e As EventArgs) Handles cmdHelpEnterData.Click
         fraHelpEnterData.Visible = True
     End Sub
 
-    Private Sub cmdHelpEnterDataClose_Click(sender As Object, e As EventArgs)
+    Private Sub cmdHelpEnterDataClose_Click(sender As Object, e As EventArgs) Handles cmdHelpEnterDataClose.Click
         fraHelpEnterData.Visible = False
     End Sub
 
-    Private Sub txt_LINE_72_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txt_LINE_72_TextChanged(sender As Object, e As EventArgs) Handles txt_LINE_72.TextChanged
         If Val(txt_LINE_72.Text) <> 0 Then
             txt_LINE_73.Text = CDbl(txt_LINE_72.Text) * CDbl(txt_Factor_72.Text)
         Else
@@ -82,7 +82,7 @@ Partial Public Class Worksheet
         WorkSheetSalesTax2.txt_SALETAX_LINE_72.Text = txt_LINE_72.Text
     End Sub
 
-    Private Sub txtTaxAreaSearch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtTaxAreaSearch_TextChanged(sender As Object, e As EventArgs) Handles txtTaxAreaSearch.TextChanged
         Dim strSearchTextAreaTax As String = ""
         Dim col As GridEXColumn
         Dim objPersonCondition As GridEXFilterCondition

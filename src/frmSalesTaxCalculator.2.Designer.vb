@@ -51,4 +51,7 @@ Partial Class frmSalesTaxCalculator
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents cmdVending As Janus.Windows.EditControls.UIButton
+    Friend WithEvents mskZipcode As Janus.Windows.GridEX.EditControls.MaskedEditBox
+    Friend WithEvents lblCity As System.Windows.Forms.Label
+    Friend WithEvents txtCity As Janus.Windows.GridEX.EditControls.EditBox
 End Class

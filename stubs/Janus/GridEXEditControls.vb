@@ -59,8 +59,10 @@ Namespace Janus.Windows.GridEX.EditControls
     Public Class NumericEditBox
         Inherits TextBox
 
+        ''' <summary>A new box holds 0, as a value that was never set.</summary>
         Public Sub New()
             TextAlign = HorizontalAlignment.Right
+            Text = "0"
         End Sub
 
         Public Property Value As Object

@@ -30,3 +30,30 @@ Public Module PdfFields
         Return oFields
     End Function
 End Module
+
+Public Module Dialogs
+    ''' <summary>
+    ''' Answers the next message box that opens by pressing its button sButton ("Yes", "No",
+    ''' "Cancel", "OK"); the text of the box is kept in LastMessage.
+    ''' </summary>
+    Public LastMessage As String
+
+    Public Sub AnswerMessageBox(ByVal sButton As String)
+        Dim oTimer As New Timer With {.Interval = 100}
+        AddHandler oTimer.Tick, Sub()
+                                    For Each oForm As Form In Application.OpenForms
+                                        If oForm.GetType().Name = "MessageBoxForm" Then
+                                            For Each oButton As Button In oForm.Controls.OfType(Of Button)()
+                                                If oButton.Text.Replace("&", "") = sButton Then
+                                                    oTimer.Stop()
+                                                    LastMessage = oForm.Text
+                                                    oButton.PerformClick()
+                                                    Exit Sub
+                                                End If
+                                            Next
+                                        End If
+                                    Next
+                                End Sub
+        oTimer.Start()
+    End Sub
+End Module
