@@ -5,6 +5,7 @@ Partial Public Class Worksheet
 
     Private Sub Worksheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         oDBTools = MainForm.oDBTools
+        oPDF = New iSED.QuickPDF2
         ' The sales sheets are shared, so each new worksheet makes its own.
         WorkSheetSalesTax1 = New WorkSheetSalesTax1
         WorkSheetSalesTax2 = New WorkSheetSalesTax2
@@ -57,6 +58,7 @@ Partial Public Class Worksheet
 
         ' The header and the return
         oDBTools.SelectData(UiGroupBox1, "CLIENT", "CLIENT_ID=@p0", oClient.CLIENT_ID)
+        cmbNextClient.SelectedValue = oClient.CLIENT_ID
         Dim oRow As DataRow = oDBTools.LoadToDataRow("TAXRETURN", "TAX_RETURN_ID", "CLIENT_ID=@p0 and PERIOD_ID=@p1", oClient.CLIENT_ID, Period)
         strTAX_RETURN_ID = If(oRow Is Nothing, "", oRow(0) & "")
         oDBTools.SelectData(UiGroupBox1, "TAXRETURN", "TAX_RETURN_ID=@p0", Val(strTAX_RETURN_ID))
@@ -221,12 +223,84 @@ Partial Public Class Worksheet
 
 #End Region
 
-    Private Sub UiContextMenuPaperForm_Popup(ByVal sender As Object, ByVal e As EventArgs)
-        Throw New NotImplementedException("issue 8")
+#Region "Print Tax Return"
+
+    ''' <summary>
+    ''' Readies the worksheet's data for the forms: saved first when changed, then read into
+    ''' oMainWorkSheet, with the Schedule A form (short or long) it needs.
+    ''' </summary>
+    Private Sub UiContextMenuPaperForm_Popup(ByVal sender As Object, ByVal e As EventArgs) Handles UiContextMenuPaperForm.Popup
+        If HasChanged() Then SaveWorkSheet()
+        FormWorkSheet2MainWorkSheet()
+        getType531Form()
     End Sub
 
+    ''' <summary>
+    ''' What the form's lines need beyond the worksheet: the district tax rate (for several
+    ''' districts, the tax of each Schedule A row at its own rate) and the period's interest.
+    ''' </summary>
     Private Sub ProcessSupplementForm()
-        Throw New NotImplementedException("issue 8")
+        oCalculator("DistrictRate") = oHeaderFooter.TaxRate
+        oCalculator("MonthlyInterest") = Val(oHeaderFooter.Interest & "")
+        hasSupplementForm = oMainWorkSheet.SchA.Count + oMainWorkSheet.SchB.Count + oMainWorkSheet.SchC.Count > 0
+        If bMoreDistrict Then
+            Dim dDistrictTax As Double
+            For Each SchA As SchAStruct In oMainWorkSheet.SchA
+                dDistrictTax += Val(SchA.Col5 & "") * Val(GetRate(SchA.LocalCode))
+            Next
+            oCalculator("f18") = Math.Round(dDistrictTax, 2)
+        End If
     End Sub
+
+    Private Sub UiCommandManager_CommandClick(ByVal sender As Object, ByVal e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles UiCommandManager.CommandClick
+        Select Case e.Command.Key
+            Case "mnuForm401PaperForm"
+                ViewTaxReturn("BOE-401-A")
+            Case "mnuForm401-EZPaperForm"
+                ViewTaxReturn("BOE-401-EZ")
+            Case "mnuForm401-GSPaperForm"
+                ViewTaxReturn("BOE-401-GS")
+            Case "mnuForm501-TKPaperForm", "mnuForm501-TK_1PaperForm", "mnuForm501-TK_2PaperForm"
+                ViewTaxReturn("BOE-501-TK")
+            Case "mnu1stPrepaymentPaperForm", "mnu2ndPrepaymentPaperForm"
+                FormWorkSheet2MainWorkSheet()
+                oMainWorkSheet.i1150 = IIf(e.Command.Key = "mnu1stPrepaymentPaperForm", 1, 2)
+                ViewTaxReturn("BOE-1150")
+        End Select
+    End Sub
+
+    ''' <summary>View / Print for the client's own form.</summary>
+    Private Sub UiButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UiButton4.Click
+        UiContextMenuPaperForm_Popup(sender, e)
+        CalcWorksheet()
+        ShowTaxReturn()
+    End Sub
+
+    Private Sub ViewTaxReturn(ByVal sForm As String)
+        sMainForm = sForm
+        FormViewPDFPeriod = Period
+        oMainForm = New CMainForm(MainForm.oDBTools.Connection, GetSavedFormPath(), MainForm.oClients.CurrentClientID, sMainForm, FormViewPDFPeriod, Type531Form)
+        sFileName = oMainForm.GroupPages()
+        oHeaderFooter = New CPdfHeaderFooter(oMainForm)
+        oCalculator = New Calculator(oMainForm.GetFormulaFilePath())
+        ProcessSupplementForm()
+        oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
+        ShowTaxReturn()
+    End Sub
+
+    ''' <summary>
+    ''' Checks the figures, fills the form built for sMainForm, keeps line 19 of a return and shows
+    ''' the form.
+    ''' </summary>
+    Private Sub ShowTaxReturn()
+        If Not ShowMessage() Then Exit Sub
+        SetDefaultValues()
+        If sMainForm.StartsWith("BOE-401") Then SaveLine19()
+        FormViewPdf.PDFFileName = sFileName
+        FormViewPdf.PDFFormTitle = "View / Print Tax Return"
+        FormViewPdf.ShowDialog()
+    End Sub
+
+#End Region
 
 End Class

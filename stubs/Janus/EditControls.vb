@@ -170,9 +170,11 @@ Namespace Janus.Windows.EditControls
 
         Public Property VisualStyle As VisualStyle
 
+        ''' <summary>A pick in a drop-down list changes the text, as TextChanged tells.</summary>
         Protected Overrides Sub OnSelectedIndexChanged(ByVal e As EventArgs)
             MyBase.OnSelectedIndexChanged(e)
             RaiseEvent SelectedItemChanged(Me, e)
+            If DropDownStyle = ComboBoxStyle.DropDownList Then OnTextChanged(e)
         End Sub
     End Class
 

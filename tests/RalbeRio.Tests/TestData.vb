@@ -57,3 +57,20 @@ Public Module Dialogs
         oTimer.Start()
     End Sub
 End Module
+
+Public Module Worksheets
+    ''' <summary>Opens the worksheet of a client and period as the main window does.</summary>
+    Public Function OpenWorksheet(ByVal sClientID As String, ByVal sPeriod As String) As RalbeRio.Worksheet
+        Dim oMain As RalbeRio.MainForm = StartMainForm()
+        Dim oWorksheet As RalbeRio.Worksheet = RalbeRio.My.MyProject.Forms.Worksheet
+        oWorksheet.oClient = oMain.oClients(sClientID)
+        oWorksheet.Period = sPeriod
+        oWorksheet.Show()
+        Application.DoEvents()
+        Return oWorksheet
+    End Function
+
+    Public Sub CloseWorksheet()
+        RalbeRio.My.MyProject.Forms.Worksheet.Dispose()
+    End Sub
+End Module
