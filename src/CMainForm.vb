@@ -38,8 +38,10 @@ Public Class CMainForm
         sTaxForm = Replace(oClient.Rows(0)("TAX_FORM") & "", "V", "")
         sIsSingle = oClient.Rows(0)("IS_SINGLE") & ""
         FormMultiDistrict = IIf(sTaxForm.StartsWith("M"), "M", "")
+        ' Schedule T goes with the form when it holds an amount; rows 116 and 207 hold its rates.
         FormT = IIf(Query("select SCHT.TAX_RETURN_ID from SCHT, TAXRETURN where SCHT.TAX_RETURN_ID = TAXRETURN.TAX_RETURN_ID" & _
-                          " and TAXRETURN.CLIENT_ID = @ClientID and TAXRETURN.PERIOD_ID = @PeriodID").Rows.Count > 0, "T", "")
+                          " and TAXRETURN.CLIENT_ID = @ClientID and TAXRETURN.PERIOD_ID = @PeriodID" & _
+                          " and ORDERID not in (116, 207) and (COLUMNA <> 0 or COLUMNB <> 0 or COLUMNC <> 0)").Rows.Count > 0, "T", "")
     End Sub
 
     ''' <summary>

@@ -25,19 +25,19 @@ Partial Public Class Worksheet
 
     ''' <summary>
     ''' Shows the return of oClient for Period: a saved one, or a new one when there is none. The
-    ''' form letter picks the tabs, the filing type the 1150 groups, and a fiscal year (which holds
-    ''' April 1) the A and C columns.
+    ''' form letter picks the tabs (a B anywhere adds Schedule B, an M several districts), the
+    ''' filing type the 1150 groups, and a fiscal year (which holds April 1) the A and C columns.
     ''' </summary>
     Private Sub LoadWorkSheet()
         bLoaded = False
         Dim sForm As String = oClient.TAX_FORM.Replace("V", "")
         Dim b401A As Boolean = sForm.IndexOf("A") = 0 Or sForm.IndexOf("B") = 0 Or sForm.IndexOf("M") = 0
         oMainWorkSheet = New MainWorkSheet
-        bMoreDistrict = sForm.IndexOf("M") = 0
+        bMoreDistrict = sForm.Contains("M")
         isApril01Period = (Period = "FiscalYear")
         TabWorkSheet.TabPages(1).TabVisible = sForm.IndexOf("G") = 0
         TabWorkSheet.TabPages(2).TabVisible = b401A
-        TabWorkSheet.TabPages(3).TabVisible = sForm.IndexOf("B") = 0
+        TabWorkSheet.TabPages(3).TabVisible = sForm.Contains("B")
         TabWorkSheet.TabPages(4).TabVisible = b401A
         TabWorkSheet.TabPages(5).TabVisible = sForm.IndexOf("G") = 0
         TabWorkSheet.TabPages(6).TabVisible = b401A
@@ -210,6 +210,11 @@ Partial Public Class Worksheet
     End Function
 
 #End Region
+
+    ''' <summary>An edit in a schedule's grid is a change of the worksheet, saved with it.</summary>
+    Private Sub GEXSchedule_CellUpdated(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles GEXSchT1.CellUpdated, GEXSchT2.CellUpdated, GEXSchB.CellUpdated, GEXDistrictTax.CellUpdated
+        bGridDataChanged = True
+    End Sub
 
 #Region "Help"
 

@@ -192,7 +192,7 @@ INSERT INTO CLIENT (CLIENT_ID, BUSINESS_NAME, OWNER_NAME, TELEPHONE, FAX, TAX_FO
   'SR','AS','100','234567','100-234567','GP4821','','','BC7225','3/1/2009','SR','QR','Maria Alvarez','','','','',''),
 (2,'Harbor Fuel Stop','Daniel Ortiz','(619) 555-0187','(619) 555-0188','G','YES','Monthly',
   'SR','ET','102','345678','102-345678','HF1934','','','BC4471','6/15/2011','SR','MO','Daniel Ortiz','(619) 555-0189','TK','ET','44','012345'),
-(3,'Coastal Hardware Co.','Henry Chen','(510) 555-0123','(510) 555-0124','B','NO','Quarterly With Prepayment',
+(3,'Coastal Hardware Co.','Henry Chen','(510) 555-0123','(510) 555-0124','BM','NO','Quarterly With Prepayment',
   'SR','BH','101','456789','101-456789','CH7710','1200 Broadway','Oakland','BC4441','1/10/2005','SR','QP','Henry Chen','','','','',''),
 (4,'Sierra Catering','Anna Novak','(916) 555-0156','(___) ___-____','M','YES','Monthly',
   'SR','KH','103','567890','103-567890','SC5502','','','BC7223','9/1/2012','SR','MO','Anna Novak','','','','',''),

@@ -77,8 +77,8 @@ Public Class FormsTests
 
     <Fact>
     Public Sub GroupPagesJoinsTheSchedulesTheClientCarries()
-        Dim nSingle As Integer = ReadPdfFields(NewMainForm("1", "BOE-401-A", "Jan-Mar", "S").GroupPages())("PageCount")
-        Dim oMulti As RalbeRio.CMainForm = NewMainForm("3", "BOE-401-A", "Jan-Mar", "S")
+        Dim nSingle As Integer = ReadPdfFields(NewMainForm("1", "BOE-401-A", "June", "S").GroupPages())("PageCount")
+        Dim oMulti As RalbeRio.CMainForm = NewMainForm("3", "BOE-401-A", "June", "S")
         Dim oFields As Dictionary(Of String, String) = ReadPdfFields(oMulti.GroupPages())
         Assert.Equal(nSingle + 2, CInt(oFields("PageCount")))
         Assert.Contains("SchB_Code1", oFields.Keys)

@@ -74,3 +74,17 @@ Public Module Worksheets
         RalbeRio.My.MyProject.Forms.Worksheet.Dispose()
     End Sub
 End Module
+
+Public Module Grids
+    ''' <summary>Types a value into a cell of a grid as a user does, and leaves the cell.</summary>
+    Public Sub EditCell(ByVal oGrid As Janus.Windows.GridEX.GridEX, ByVal iRow As Integer, ByVal iCol As Integer, ByVal sValue As String)
+        Dim oView As DataGridView = oGrid.Controls.OfType(Of DataGridView)().First()
+        oGrid.Row = iRow
+        oGrid.Col = iCol
+        oGrid.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.True
+        oView.CurrentCell = oView(iCol, iRow)
+        oView.BeginEdit(True)
+        oView.EditingControl.Text = sValue
+        oView.EndEdit()
+    End Sub
+End Module
