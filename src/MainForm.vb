@@ -7,6 +7,9 @@ Public Class MainForm
     Public oClients As CClients
 
     Public Sub New()
+        ' The figures are US dollars and dates, as the code writes and reads them.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = Globalization.CultureInfo.GetCultureInfo("en-US")
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
         InitializeComponent()
         Dim sDataFile As String = Configuration.ConfigurationManager.AppSettings("DataFile")
         oDBTools = New CDBTools(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sDataFile))
@@ -34,10 +37,15 @@ Public Class MainForm
         Worksheet.Period = lstPeriod.SelectedValue
         Worksheet.ShowDialog()
         Worksheet.Dispose()
+        frmSalesTaxCalculator.Dispose()
     End Sub
 
+    ''' <summary>The Quick Sales Tax Calculator, on its own; it reads the shared sales sheet.</summary>
     Private Sub cmdCalculator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculator.Click
-        Throw New NotImplementedException("issue 7")
+        If Worksheet.WorkSheetSalesTax2 Is Nothing Then Worksheet.WorkSheetSalesTax2 = New WorkSheetSalesTax2
+        frmSalesTaxCalculator.isMainForm = True
+        frmSalesTaxCalculator.ShowDialog()
+        frmSalesTaxCalculator.Dispose()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

@@ -8,7 +8,7 @@ Public Class MainWorkSheet
     ''' LINE68, LINE70, LINE72, LINE90, and with a trailing A the column A lines of a period split
     ''' by a rate change. A value is a number, or "" when the return has no sales lines.
     ''' </summary>
-    Public SaleTax As New Dictionary(Of String, Object)
+    Public SaleTax As New Hashtable
     Public SchA As New List(Of SchAStruct)
     Public SchB As New List(Of SchBStruct)
     Public SchC As New List(Of SchCStruct)

@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class frmSalesTaxCalculator
 	Inherits System.Windows.Forms.Form
 
-    Private Sub frmSalesTaxCalculator_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmSalesTaxCalculator_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         'Set based on period selection 
         Dim arrMonths As String() = {"", "January", "February", "March", "April", "May", "June", "July", "August", "September", "October", "November", "December"}
 

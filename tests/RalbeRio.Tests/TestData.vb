@@ -88,3 +88,28 @@ Public Module Grids
         oView.EndEdit()
     End Sub
 End Module
+
+Public Module Viewer
+    ''' <summary>The PDF the next viewer showed, and its title; the viewer is closed at once.</summary>
+    Public ShownPdf, ShownTitle As String
+
+    Public Sub CloseNextPdfViewer()
+        ShownPdf = ""
+        Dim oTimer As New Timer With {.Interval = 100}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oViewer As RalbeRio.FormViewPdf = Application.OpenForms.OfType(Of RalbeRio.FormViewPdf)().FirstOrDefault(Function(f) f.Visible)
+                                    If oViewer Is Nothing Then Exit Sub
+                                    oTimer.Stop()
+                                    ShownPdf = oViewer.PDFFileName
+                                    ShownTitle = oViewer.PDFFormTitle
+                                    oViewer.Close()
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    ''' <summary>Chooses a command of the worksheet's menus, as a click on its menu item does.</summary>
+    Public Sub ChooseCommand(ByVal oWorksheet As RalbeRio.Worksheet, ByVal sKey As String)
+        Dim oManager As Janus.Windows.UI.CommandBars.UICommandManager = oWorksheet.UiCommandManager
+        oManager.GetType().GetMethod("OnCommandClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oManager, {oManager.Commands(sKey)})
+    End Sub
+End Module
