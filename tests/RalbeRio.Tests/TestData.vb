@@ -113,3 +113,23 @@ Public Module Viewer
         oManager.GetType().GetMethod("OnCommandClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oManager, {oManager.Commands(sKey)})
     End Sub
 End Module
+
+Public Module Forms
+    ''' <summary>Runs oAction on the next form of type T that is shown, from inside its dialog.</summary>
+    Public Sub WhenShown(Of T As Form)(ByVal oAction As Action(Of T))
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub()
+                                    Dim oForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                    If oForm Is Nothing Then Exit Sub
+                                    oTimer.Stop()
+                                    oAction(oForm)
+                                End Sub
+        oTimer.Start()
+    End Sub
+
+    ''' <summary>Raises a control's event as the user's action does (OnLeave, OnClick, OnKeyPress...).</summary>
+    Public Sub Raise(ByVal oControl As Control, ByVal sMethod As String, Optional ByVal e As EventArgs = Nothing)
+        Dim oMethod As Reflection.MethodInfo = GetType(Control).GetMethod(sMethod, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        oMethod.Invoke(oControl, {If(e, EventArgs.Empty)})
+    End Sub
+End Module
