@@ -37,7 +37,9 @@ Public Class MainForm
         Worksheet.Period = lstPeriod.SelectedValue
         Worksheet.ShowDialog()
         Worksheet.Dispose()
-        frmSalesTaxCalculator.Dispose()
+        ' The worksheet's calculator goes with it, to be built anew for the next one.
+        My.Forms.frmSalesTaxCalculator = Nothing
+        Worksheet.isCalcLoad = False
     End Sub
 
     ''' <summary>The Quick Sales Tax Calculator, on its own; it reads the shared sales sheet.</summary>

@@ -271,6 +271,18 @@ Partial Public Class Worksheet
                 FormWorkSheet2MainWorkSheet()
                 oMainWorkSheet.i1150 = IIf(e.Command.Key = "mnu1stPrepaymentPaperForm", 1, 2)
                 ViewTaxReturn("BOE-1150")
+            Case "mnuForm401"
+                EFileTaxReturn("BOE-401-A")
+            Case "mnuForm401-EZ"
+                EFileTaxReturn("BOE-401-EZ")
+            Case "mnuForm401-GS"
+                EFileTaxReturn("BOE-401-GS")
+            Case "mnuForm501-TK", "mnuForm501-TK_1", "mnuForm501-TK_2"
+                EFileTaxReturn("BOE-501-TK")
+            Case "mnu1stPrepaymentEfile", "mnu2ndPrepaymentEfile"
+                FormWorkSheet2MainWorkSheet()
+                oMainWorkSheet.i1150 = IIf(e.Command.Key = "mnu1stPrepaymentEfile", 1, 2)
+                EFileTaxReturn("BOE-1150")
         End Select
     End Sub
 
@@ -282,6 +294,15 @@ Partial Public Class Worksheet
     End Sub
 
     Private Sub ViewTaxReturn(ByVal sForm As String)
+        BuildTaxReturn(sForm)
+        ShowTaxReturn()
+    End Sub
+
+    ''' <summary>
+    ''' Builds the form sForm of the worksheet: its pages, its header values and its lines worked
+    ''' out by the calculator.
+    ''' </summary>
+    Private Sub BuildTaxReturn(ByVal sForm As String)
         sMainForm = sForm
         FormViewPDFPeriod = Period
         oMainForm = New CMainForm(MainForm.oDBTools.Connection, GetSavedFormPath(), MainForm.oClients.CurrentClientID, sMainForm, FormViewPDFPeriod, Type531Form)
@@ -290,7 +311,6 @@ Partial Public Class Worksheet
         oCalculator = New Calculator(oMainForm.GetFormulaFilePath())
         ProcessSupplementForm()
         oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
-        ShowTaxReturn()
     End Sub
 
     ''' <summary>

@@ -56,6 +56,7 @@ Public Class CalculatorTests
     Public Sub FromTheWorksheetTheTotalsGoToTheSalesSheetAndAreSaved()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Jul-Sep")
         Dim bExcluded As Boolean
+        LastMessage = ""
         WhenShown(Of RalbeRio.frmSalesTaxCalculator)(Sub(f)
                                                          EditCell(f.grdGrossSales, 3, 2, "10950")
                                                          EditCell(f.grdTotalPurchases, 1, 2, "500")
@@ -70,6 +71,22 @@ Public Class CalculatorTests
         Assert.Equal("1", oMain.oDBTools.LoadToDataRow("PREPARER", "ENTER_ON_CALCULATOR", "1=1")(0).ToString)
         Assert.Equal(10950.0, CDbl(oMain.oDBTools.LoadToDataRow("TAXRETURN, SALETAX", "LINE_1", "TAXRETURN.TAX_RETURN_ID=SALETAX.TAX_RETURN_ID and CLIENT_ID=1 and PERIOD_ID='Jul-Sep'")(0)))
         oMain.oDBTools.InsertSQL("Update PREPARER set ENTER_ON_CALCULATOR=false")
+    End Sub
+
+    <Fact>
+    Public Sub DieselExciseGoesToOtherAndGallonsOpenFuelPurchased()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("2", "March")
+        WhenShown(Of RalbeRio.frmSalesTaxCalculator)(Sub(f)
+                                                         EditCell(f.grdGrossSales, 25, 2, "11000")
+                                                         EditCell(f.grdGrossSales, 27, 2, "1000")
+                                                         f.btnGallons.PerformClick()
+                                                     End Sub)
+        LastMessage = ""
+        Raise(oWorksheet.chkEnterOnSalesTaxCalc, "OnClick")
+        oMain.oDBTools.InsertSQL("Update PREPARER set ENTER_ON_CALCULATOR=false")
+        Assert.Equal("", LastMessage)
+        Assert.Contains("27\Stateexcisetax\$100.00", RalbeRio.Worksheet.WorkSheetSalesTax2.txt_TAXRETURN_OTHER.Text)
+        Assert.Equal(1, oWorksheet.TabWorkSheet.SelectedIndex)
     End Sub
 
 End Class

@@ -34,9 +34,10 @@ End Module
 Public Module Dialogs
     ''' <summary>
     ''' Answers the next message box that opens by pressing its button sButton ("Yes", "No",
-    ''' "Cancel", "OK"); the text of the box is kept in LastMessage.
+    ''' "Cancel", "OK"); the title of the box is kept in LastMessage, its message in
+    ''' LastMessageText (a private field of Mono's message box).
     ''' </summary>
-    Public LastMessage As String
+    Public LastMessage, LastMessageText As String
 
     Public Sub AnswerMessageBox(ByVal sButton As String)
         Dim oTimer As New Timer With {.Interval = 100}
@@ -47,6 +48,7 @@ Public Module Dialogs
                                                 If oButton.Text.Replace("&", "") = sButton Then
                                                     oTimer.Stop()
                                                     LastMessage = oForm.Text
+                                                    LastMessageText = oForm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oForm)
                                                     oButton.PerformClick()
                                                     Exit Sub
                                                 End If
@@ -72,6 +74,8 @@ Public Module Worksheets
 
     Public Sub CloseWorksheet()
         RalbeRio.My.MyProject.Forms.Worksheet.Dispose()
+        RalbeRio.My.MyProject.Forms.frmSalesTaxCalculator = Nothing
+        RalbeRio.Worksheet.isCalcLoad = False
     End Sub
 End Module
 
@@ -115,14 +119,23 @@ Public Module Viewer
 End Module
 
 Public Module Forms
-    ''' <summary>Runs oAction on the next form of type T that is shown, from inside its dialog.</summary>
+    ''' <summary>
+    ''' Runs oAction on the next form of type T that is shown, from inside its dialog; the form is
+    ''' closed if the action leaves it open, and a failure is kept in LastMessage.
+    ''' </summary>
     Public Sub WhenShown(Of T As Form)(ByVal oAction As Action(Of T))
         Dim oTimer As New Timer With {.Interval = 200}
         AddHandler oTimer.Tick, Sub()
                                     Dim oForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                     If oForm Is Nothing Then Exit Sub
                                     oTimer.Stop()
-                                    oAction(oForm)
+                                    Try
+                                        oAction(oForm)
+                                    Catch ex As Exception
+                                        LastMessage = ex.ToString
+                                    Finally
+                                        If oForm.Visible Then oForm.Close()
+                                    End Try
                                 End Sub
         oTimer.Start()
     End Sub
