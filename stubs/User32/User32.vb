@@ -8,7 +8,7 @@ Public Module User32
     Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal display As IntPtr) As IntPtr
     Private Declare Function XQueryTree Lib "libX11.so.6" (ByVal display As IntPtr, ByVal w As IntPtr, ByRef root As IntPtr, ByRef parent As IntPtr, ByRef children As IntPtr, ByRef count As Integer) As Integer
     Private Declare Function XFetchName Lib "libX11.so.6" (ByVal display As IntPtr, ByVal w As IntPtr, ByRef name As IntPtr) As Integer
-    Private Declare Function XRaiseWindow Lib "libX11.so.6" (ByVal display As IntPtr, ByVal w As IntPtr) As Integer
+    Private Declare Function XMapRaised Lib "libX11.so.6" (ByVal display As IntPtr, ByVal w As IntPtr) As Integer
     Private Declare Function XFlush Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
     Private Declare Function XFree Lib "libX11.so.6" (ByVal data As IntPtr) As Integer
 
@@ -21,7 +21,7 @@ Public Module User32
 
     ' hWndInsertAfter -1 (HWND_TOPMOST) and the flags 3 (no move, no size) come down to a raise.
     Public Function SetWindowPos(ByVal hWnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
-        XRaiseWindow(Display, New IntPtr(hWnd))
+        XMapRaised(Display, New IntPtr(hWnd))
         XFlush(Display)
         Return 1
     End Function
