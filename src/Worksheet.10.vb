@@ -6,6 +6,8 @@ Partial Public Class Worksheet
     Private Sub Worksheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         oDBTools = MainForm.oDBTools
         oPDF = New iSED.QuickPDF2
+        ' The E-file button (hidden by the designer) drops the E-file menu, whose commands now file.
+        cmdEfile.Visible = True
         ' The sales sheets are shared, so each new worksheet makes its own.
         WorkSheetSalesTax1 = New WorkSheetSalesTax1
         WorkSheetSalesTax2 = New WorkSheetSalesTax2

@@ -6,11 +6,6 @@ Partial Public Class Worksheet
 
 #Region "E-file"
 
-    ''' <summary>The E-file button (hidden by the designer) drops the E-file menu, now joined.</summary>
-    Private Sub Worksheet_ShowEFile(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        cmdEfile.Visible = True
-    End Sub
-
     ''' <summary>
     ''' Files the form sForm through the BOE e-file service: built and checked as the paper form
     ''' is (a prepayment's data is readied by the caller), sent, and answered with the
