@@ -8,6 +8,8 @@ Partial Public Class Worksheet
         oPDF = New iSED.QuickPDF2
         ' The E-file button (hidden by the designer) drops the E-file menu, whose commands now file.
         cmdEfile.Visible = True
+        ' So is the last period's box (both sales sheets hold last-period groups).
+        chkLastPeriodSaleTax.Visible = True
         ' The sales sheets are shared, so each new worksheet makes its own.
         WorkSheetSalesTax1 = New WorkSheetSalesTax1
         WorkSheetSalesTax2 = New WorkSheetSalesTax2
@@ -65,8 +67,8 @@ Partial Public Class Worksheet
         strTAX_RETURN_ID = If(oRow Is Nothing, "", oRow(0) & "")
         oDBTools.SelectData(UiGroupBox1, "TAXRETURN", "TAX_RETURN_ID=@p0", Val(strTAX_RETURN_ID))
         txt_TAXRETURN_PERIOD_ID.Text = Period
-        oDBTools.SelectData(UITPSalesTax, "TAXRETURN", "TAX_RETURN_ID=@p0", Val(strTAX_RETURN_ID))
-        oTableTAXRETURN = oDBTools.Tables(UITPSalesTax, "TAXRETURN")
+        ' Every TAXRETURN box of the worksheet (header, tabs, cover letter) is in UiGroupBox1.
+        oTableTAXRETURN = oDBTools.Tables(UiGroupBox1, "TAXRETURN")
         oTableTAXRETURN("PERIOD_ID").FieldValue = Period
         If strTAX_RETURN_ID = "" Then
             oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = "1"
@@ -171,13 +173,14 @@ Partial Public Class Worksheet
     End Sub
 
     ''' <summary>
-    ''' The rates of Section D from EFFECT: gasoline (line 71), diesel and the partial exemption
-    ''' (line 73), in percent there.
+    ''' The rates of Section D from EFFECT: gasoline (line 71), diesel above the regular rate and
+    ''' the partial exemption (line 73), in percent there.
     ''' </summary>
     Private Sub LoadSectionD()
         txt_Factor_70.Text = GetEffectRate("FUEL")
         txt_Factor_70_A.Text = txt_Factor_70.Text
-        dieselRate = GetEffectRate("DIESEL")
+        ' Diesel bears the part of its rate above the regular one (line 15, 1.75%).
+        dieselRate = Math.Round(GetEffectRate("DIESEL") - GetEffectRate("REGULAR"), 6)
         txt_Factor_72.Text = GetEffectRate("EXEMPTION")
         isSectionD_Edit = True
     End Sub

@@ -20,7 +20,7 @@ Partial Public Class Worksheet
         GEXSchT2.AllowEdit = InheritableBoolean.False
     End Sub
 
-    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click
+    Private Sub cmdClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClear.Click, UiButton2.Click
         If MsgBox("Are you sure you want to clear tax return of " & Period & " and its all contents ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "California Sales and Use Tax System 2015") = MsgBoxResult.Yes Then
             If strTAX_RETURN_ID <> "" Then oDBTools.UpdateSQL("delete from TAXRETURN where TAX_RETURN_ID=" & strTAX_RETURN_ID)
             LoadWorkSheet()
@@ -93,7 +93,7 @@ Partial Public Class Worksheet
         Dim sPaymentOption0 As String
         Dim sPaymentOption1 As String
         ' Check control data
-        HasChanged = oDBTools.HasChange(UITPSalesTax, "TAXRETURN")
+        HasChanged = oDBTools.HasChange(UiGroupBox1, "TAXRETURN")
         HasChanged = HasChanged Or oDBTools.HasChange(UITPSalesTax, "SALETAX")
         HasChanged = HasChanged Or bGridDataChanged
         HasChanged = HasChanged Or strDEAR <> DEAR.Text Or strNGAY <> NGAY.Text
@@ -106,7 +106,7 @@ Partial Public Class Worksheet
 
     End Function
 
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click, UiButton3.Click
         WorkSheetSalesTax2.chkCalcFrom12_2_1.Checked = False
 
         If HasChanged() Then
@@ -132,14 +132,14 @@ Partial Public Class Worksheet
     End Sub
 
     Private Sub SaveTaxReturn()
+        oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = IIf(UGB_PAYMENT_OPTION_1ST_1.Checked = True, "1", "2")
+        oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue = IIf(UGB_PAYMENT_OPTION_2ND_1.Checked = True, "1", "2")
         If strTAX_RETURN_ID = "" Then
             oTableTAXRETURN("CLIENT_ID").FieldValue = oClient.CLIENT_ID
-            oDBTools.InsertData(UITPSalesTax, "TAXRETURN")
+            oDBTools.InsertData(UiGroupBox1, "TAXRETURN")
             strTAX_RETURN_ID = oDBTools.GetMaxID("TAXRETURN", "TAX_RETURN_ID")
         Else
-            oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = IIf(UGB_PAYMENT_OPTION_1ST_1.Checked = True, "1", "2")
-            oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue = IIf(UGB_PAYMENT_OPTION_2ND_1.Checked = True, "1", "2")
-            oDBTools.UpdateData(UITPSalesTax, "TAXRETURN", "TAX_RETURN_ID=" & strTAX_RETURN_ID)
+            oDBTools.UpdateData(UiGroupBox1, "TAXRETURN", "TAX_RETURN_ID=" & strTAX_RETURN_ID)
         End If
     End Sub
 

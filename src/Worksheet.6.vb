@@ -127,8 +127,8 @@ Partial Public Class Worksheet
     Private Sub grSectionD2_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles grSectionD2.Enter
 
         If isSectionD_Edit Then
-            txt_LINE_70.ReadOnly = True
-            txt_LINE_15.ReadOnly = True
+            txt_LINE_70.ReadOnly = False
+            txt_LINE_15.ReadOnly = False
         Else
             txt_LINE_70.ReadOnly = True
             txt_LINE_15.ReadOnly = True

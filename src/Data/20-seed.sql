@@ -117,46 +117,47 @@ INSERT INTO PERIODMAINFORM (PERIOD_ID, ID_MAIN_FORM, STR_DUE, STR_FOR, SUB_ZIPCO
 -- Local codes (sample): the district rate beyond the statewide rate, by quarter 1..4.
 -- '000' has no district tax; 013 is not in force in the first quarter ('x').
 INSERT INTO LOCALCODE (LOCAL_CODE_ID, DISTRICT_TAX_NAME, TAX_RATE_1, TAX_RATE_2, TAX_RATE_3, TAX_RATE_4) VALUES
-('000','Unincorporated area (no district tax)','0','0','0','0'),
-('010','Alameda County','0.015','0.02','0.02','0.02'),
-('011','City of Oakland','0.015','0.02','0.02','0.02'),
-('012','City of Berkeley','0.015','0.02','0.02','0.02'),
-('013','City of Berkeley Waterfront District','x','0.025','0.025','0.025'),
-('150','Kern County','0','0','0','0'),
-('190','Los Angeles County','0.015','0.015','0.015','0.015'),
-('191','City of Los Angeles','0.015','0.015','0.015','0.015'),
-('192','City of Santa Monica','0.02','0.02','0.02','0.02'),
-('193','City of Pasadena','0.015','0.015','0.015','0.015'),
-('340','Sacramento County','0.005','0.005','0.005','0.005'),
-('341','City of Sacramento','0.005','0.005','0.005','0.005'),
-('342','City of Galt','0.01','0.01','0.01','0.01'),
-('370','San Diego County','0.005','0.005','0.005','0.005'),
-('371','City of San Diego','0.005','0.005','0.005','0.005'),
-('372','City of La Mesa','0.0125','0.0125','0.0125','0.0125'),
-('380','San Francisco County','0.0125','0.0125','0.0125','0.0125');
+('000','UNINCORPORATED AREA (NO DISTRICT TAX)','0','0','0','0'),
+('010','ALAMEDA COUNTY','0.015','0.02','0.02','0.02'),
+('011','CITY OF OAKLAND','0.015','0.02','0.02','0.02'),
+('012','CITY OF BERKELEY','0.015','0.02','0.02','0.02'),
+('013','CITY OF BERKELEY WATERFRONT DISTRICT','x','0.025','0.025','0.025'),
+('150','KERN COUNTY','0','0','0','0'),
+('190','LOS ANGELES COUNTY','0.015','0.015','0.015','0.015'),
+('191','CITY OF LOS ANGELES','0.015','0.015','0.015','0.015'),
+('192','CITY OF SANTA MONICA','0.02','0.02','0.02','0.02'),
+('193','CITY OF PASADENA','0.015','0.015','0.015','0.015'),
+('340','SACRAMENTO COUNTY','0.005','0.005','0.005','0.005'),
+('341','CITY OF SACRAMENTO','0.005','0.005','0.005','0.005'),
+('342','CITY OF GALT','0.01','0.01','0.01','0.01'),
+('370','SAN DIEGO COUNTY','0.005','0.005','0.005','0.005'),
+('371','CITY OF SAN DIEGO','0.005','0.005','0.005','0.005'),
+('372','CITY OF LA MESA','0.0125','0.0125','0.0125','0.0125'),
+('380','SAN FRANCISCO COUNTY','0.0125','0.0125','0.0125','0.0125');
 
--- The 58 counties with their county codes.
+-- The 58 counties with their county codes. County and district names are in capitals, as
+-- the spread of Schedule A to Schedule B compares them.
 INSERT INTO COUNTY (COUNTY_CODE, COUNTY_NAME) VALUES
-('01','Alameda'),('02','Alpine'),('03','Amador'),('04','Butte'),('05','Calaveras'),
-('06','Colusa'),('07','Contra Costa'),('08','Del Norte'),('09','El Dorado'),('10','Fresno'),
-('11','Glenn'),('12','Humboldt'),('13','Imperial'),('14','Inyo'),('15','Kern'),
-('16','Kings'),('17','Lake'),('18','Lassen'),('19','Los Angeles'),('20','Madera'),
-('21','Marin'),('22','Mariposa'),('23','Mendocino'),('24','Merced'),('25','Modoc'),
-('26','Mono'),('27','Monterey'),('28','Napa'),('29','Nevada'),('30','Orange'),
-('31','Placer'),('32','Plumas'),('33','Riverside'),('34','Sacramento'),('35','San Benito'),
-('36','San Bernardino'),('37','San Diego'),('38','San Francisco'),('39','San Joaquin'),('40','San Luis Obispo'),
-('41','San Mateo'),('42','Santa Barbara'),('43','Santa Clara'),('44','Santa Cruz'),('45','Shasta'),
-('46','Sierra'),('47','Siskiyou'),('48','Solano'),('49','Sonoma'),('50','Stanislaus'),
-('51','Sutter'),('52','Tehama'),('53','Trinity'),('54','Tulare'),('55','Tuolumne'),
-('56','Ventura'),('57','Yolo'),('58','Yuba');
+('01','ALAMEDA'),('02','ALPINE'),('03','AMADOR'),('04','BUTTE'),('05','CALAVERAS'),
+('06','COLUSA'),('07','CONTRA COSTA'),('08','DEL NORTE'),('09','EL DORADO'),('10','FRESNO'),
+('11','GLENN'),('12','HUMBOLDT'),('13','IMPERIAL'),('14','INYO'),('15','KERN'),
+('16','KINGS'),('17','LAKE'),('18','LASSEN'),('19','LOS ANGELES'),('20','MADERA'),
+('21','MARIN'),('22','MARIPOSA'),('23','MENDOCINO'),('24','MERCED'),('25','MODOC'),
+('26','MONO'),('27','MONTEREY'),('28','NAPA'),('29','NEVADA'),('30','ORANGE'),
+('31','PLACER'),('32','PLUMAS'),('33','RIVERSIDE'),('34','SACRAMENTO'),('35','SAN BENITO'),
+('36','SAN BERNARDINO'),('37','SAN DIEGO'),('38','SAN FRANCISCO'),('39','SAN JOAQUIN'),('40','SAN LUIS OBISPO'),
+('41','SAN MATEO'),('42','SANTA BARBARA'),('43','SANTA CLARA'),('44','SANTA CRUZ'),('45','SHASTA'),
+('46','SIERRA'),('47','SISKIYOU'),('48','SOLANO'),('49','SONOMA'),('50','STANISLAUS'),
+('51','SUTTER'),('52','TEHAMA'),('53','TRINITY'),('54','TULARE'),('55','TUOLUMNE'),
+('56','VENTURA'),('57','YOLO'),('58','YUBA');
 
 INSERT INTO ZIPCODE (ZIPCODE, CITY, COUNTYNAME) VALUES
-('90012','Los Angeles','Los Angeles'),('90401','Santa Monica','Los Angeles'),
-('91101','Pasadena','Los Angeles'),('94103','San Francisco','San Francisco'),
-('94607','Oakland','Alameda'),('94704','Berkeley','Alameda'),
-('95814','Sacramento','Sacramento'),('95632','Galt','Sacramento'),
-('92101','San Diego','San Diego'),('91942','La Mesa','San Diego'),
-('93301','Bakersfield','Kern');
+('90012','Los Angeles','LOS ANGELES'),('90401','Santa Monica','LOS ANGELES'),
+('91101','Pasadena','LOS ANGELES'),('94103','San Francisco','SAN FRANCISCO'),
+('94607','Oakland','ALAMEDA'),('94704','Berkeley','ALAMEDA'),
+('95814','Sacramento','SACRAMENTO'),('95632','Galt','SACRAMENTO'),
+('92101','San Diego','SAN DIEGO'),('91942','La Mesa','SAN DIEGO'),
+('93301','Bakersfield','KERN');
 
 -- Rates in percent for 2015. REGULAR is the statewide rate; the others are sample values
 -- (EXCISE per gallon of diesel, changing on July 1).

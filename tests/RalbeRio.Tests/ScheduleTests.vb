@@ -38,7 +38,7 @@ Public Class ScheduleTests
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("3", "Jan-Mar")
         oWorksheet.TabWorkSheet.SelectedIndex = 3
         oWorksheet.cmbCode.Value = "01"
-        Assert.Equal("Alameda", oWorksheet.txtCounty.Text)
+        Assert.Equal("ALAMEDA", oWorksheet.txtCounty.Text)
         oWorksheet.txtAmount.Text = "400"
         oWorksheet.cmdCounty.PerformClick()
         Dim oFirst As Janus.Windows.GridEX.GridEXRow = Rows(oWorksheet.GEXSchB)(0)
@@ -61,6 +61,14 @@ Public Class ScheduleTests
         Assert.True(CBool(oAlameda.Cells("SELECT").Value))
         Assert.Equal(200.0, CDbl(oAlameda.Cells("AMOUNT").Value))
         Assert.Equal("200", oDBTools.LoadToDataRow("SCHB", "AMOUNT", "TAX_RETURN_ID=3 and CODE='01'")(0).ToString)
+        ' Two cities of one county add up on its row.
+        For Each sCodeAmount As String In {"192|5000", "193|3000"}
+            oWorksheet.cmbLocalCode.Value = sCodeAmount.Split("|"c)(0)
+            oWorksheet.txtA5.Text = sCodeAmount.Split("|"c)(1)
+            oWorksheet.txtA6A7.Text = "0"
+            oWorksheet.cmdAddDistrictTax.PerformClick()
+        Next
+        Assert.Equal(80.0, CDbl(Rows(oWorksheet.GEXSchB).First(Function(r) r.Cells("COUNTY_CODE").Value = "19").Cells("AMOUNT").Value))
         Assert.True(oWorksheet.cmdEFiling.Enabled)
     End Sub
 
@@ -68,17 +76,17 @@ Public Class ScheduleTests
     Public Sub ScheduleTEntriesAreSavedInOrderAndReloaded()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Jan-Mar")
         oWorksheet.TabWorkSheet.SelectedIndex = 4
-        EditCell(oWorksheet.GEXSchT1, 0, 1, "250")
+        EditCell(oWorksheet.GEXSchT1, 0, 2, "250")
         EditCell(oWorksheet.GEXSchT2, 1, 2, "75")
         oWorksheet.cmdSave.PerformClick()
-        Dim dt As DataTable = oDBTools.LoadToDataset("SCHT", "ORDERID, COLUMNA, COLUMNB", "TAX_RETURN_ID=1 order by ORDERID").Tables(0)
+        Dim dt As DataTable = oDBTools.LoadToDataset("SCHT", "ORDERID, COLUMNB", "TAX_RETURN_ID=1 order by ORDERID").Tables(0)
         Assert.Equal(16 + 7, dt.Rows.Count)
         Assert.Equal("101", dt.Rows(0)("ORDERID").ToString)
-        Assert.Equal(250.0, CDbl(dt.Rows(0)("COLUMNA")))
+        Assert.Equal(250.0, CDbl(dt.Rows(0)("COLUMNB")))
         Assert.Equal("202", dt.Rows(17)("ORDERID").ToString)
         CloseWorksheet()
         oWorksheet = OpenWorksheet("1", "Jan-Mar")
-        Assert.Equal(250.0, CDbl(Rows(oWorksheet.GEXSchT1)(0).Cells("COLUMN_A").Value))
+        Assert.Equal(250.0, CDbl(Rows(oWorksheet.GEXSchT1)(0).Cells("COLUMN_B").Value))
         Assert.Equal("STATE TAX RATE", Rows(oWorksheet.GEXSchT1)(15).Cells("COLUMN0").Value)
     End Sub
 
@@ -109,10 +117,13 @@ Public Class ScheduleTests
     <Fact>
     Public Sub SectionDLinesWorkOutAndCopyToTheSalesSheet()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("2", "February")
+        oWorksheet.TabWorkSheet.SelectedIndex = 5
+        Raise(oWorksheet.grSectionD2, "OnEnter")
+        Assert.False(oWorksheet.txt_LINE_70.ReadOnly Or oWorksheet.txt_LINE_15.ReadOnly)
         oWorksheet.txt_LINE_70.Text = "10000"
         oWorksheet.txt_LINE_15.Text = "2000"
         Assert.Equal(225.0, CDbl(oWorksheet.txt_LINE_71.Text))
-        Assert.Equal(185.0, CDbl(oWorksheet.txt_Diesel.Text))
+        Assert.Equal(35.0, CDbl(oWorksheet.txt_Diesel.Text))
         Assert.Equal("10000", RalbeRio.Worksheet.WorkSheetSalesTax2.txt_SALETAX_LINE_70.Text)
         CloseWorksheet()
         oWorksheet = OpenWorksheet("1", "Jan-Mar")

@@ -80,12 +80,15 @@ Public Module Worksheets
 End Module
 
 Public Module Grids
-    ''' <summary>Types a value into a cell of a grid as a user does, and leaves the cell.</summary>
+    ''' <summary>
+    ''' Clicks a cell of a grid and types a value into it as a user does, and leaves the cell; the
+    ''' grid's own Click handler decides whether the cell can be edited.
+    ''' </summary>
     Public Sub EditCell(ByVal oGrid As Janus.Windows.GridEX.GridEX, ByVal iRow As Integer, ByVal iCol As Integer, ByVal sValue As String)
         Dim oView As DataGridView = oGrid.Controls.OfType(Of DataGridView)().First()
         oGrid.Row = iRow
         oGrid.Col = iCol
-        oGrid.AllowEdit = Janus.Windows.GridEX.InheritableBoolean.True
+        Raise(oGrid, "OnClick")
         oView.CurrentCell = oView(iCol, iRow)
         oView.BeginEdit(True)
         oView.EditingControl.Text = sValue

@@ -40,7 +40,9 @@ Public Class WorksheetTests
     Public Sub SaveInsertsANewReturnOnceThenUpdatesIt()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("9", "Jan-Mar")
         Line1.Text = "5000"
+        oWorksheet.UGB_PAYMENT_OPTION_1ST_2.Checked = True
         oWorksheet.cmdSave.PerformClick()
+        Assert.Equal("2", oDBTools.LoadToDataRow("TAXRETURN", "PAYMENT_OPTION_1ST", "CLIENT_ID=9 and PERIOD_ID='Jan-Mar'")(0))
         Line1.Text = "6000"
         oWorksheet.cmdSave.PerformClick()
         Dim dt As DataTable = oDBTools.LoadToDataset("TAXRETURN, SALETAX", "SALETAX.LINE_1", "TAXRETURN.TAX_RETURN_ID=SALETAX.TAX_RETURN_ID and CLIENT_ID=9 and PERIOD_ID='Jan-Mar'").Tables(0)
@@ -52,6 +54,25 @@ Public Class WorksheetTests
     End Sub
 
     <Fact>
+    Public Sub HeaderAndSignedDatesAreSavedByTheTitleBarSave()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Oct-Dec")
+        oWorksheet.msk_TAXRETURN_PERIOD_FOR_FROM.Text = "10/01/2015"
+        oWorksheet.msk_TAXRETURN_PERIOD_FOR_TO.Text = "12/31/2015"
+        oWorksheet.txt_TAXRETURN_SUB_ZIPCODE.Text = "9876"
+        oWorksheet.msk_TAXRETURN_SIGNER_DATE_401.Text = "01/15/2016"
+        oWorksheet.UiButton3.PerformClick()
+        Assert.Equal({"10/01/2015", "12/31/2015", "9876", "01/15/2016"}, oDBTools.LoadToDataRow("TAXRETURN", "PERIOD_FOR_FROM, PERIOD_FOR_TO, SUB_ZIPCODE, SIGNER_DATE_401", "CLIENT_ID=1 and PERIOD_ID='Oct-Dec'").ItemArray)
+        CloseWorksheet()
+        oWorksheet = OpenWorksheet("1", "Oct-Dec")
+        Assert.Equal("01/15/2016", oWorksheet.msk_TAXRETURN_SIGNER_DATE_401.Text)
+        oWorksheet.txt_TAXRETURN_SUB_ZIPCODE.Text = "9877"
+        LastMessage = ""
+        AnswerMessageBox("No")
+        oWorksheet.cmdClose.PerformClick()
+        Assert.Equal("California Sales and Use Tax System 2015", LastMessage)
+    End Sub
+
+    <Fact>
     Public Sub ClearDeletesTheReturnOnlyWhenConfirmed()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("4", "February")
         Line1.Text = "700"
@@ -60,7 +81,7 @@ Public Class WorksheetTests
         oWorksheet.cmdClear.PerformClick()
         Assert.NotNull(oDBTools.LoadToDataRow("TAXRETURN", "*", "CLIENT_ID=4 and PERIOD_ID='February'"))
         AnswerMessageBox("Yes")
-        oWorksheet.cmdClear.PerformClick()
+        oWorksheet.UiButton2.PerformClick()
         Assert.Null(oDBTools.LoadToDataRow("TAXRETURN", "*", "CLIENT_ID=4 and PERIOD_ID='February'"))
         Assert.Equal(0D, CDec(Line1.Value))
     End Sub
@@ -97,6 +118,7 @@ Public Class WorksheetTests
     <Fact>
     Public Sub LastPeriodShowsTheLatestEarlierReturn()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Apr-Jun")
+        Assert.True(oWorksheet.chkLastPeriodSaleTax.Visible)
         oWorksheet.chkLastPeriodSaleTax.Checked = True
         Dim oGroup As Control = RalbeRio.Worksheet.WorkSheetSalesTax1.UIGBLastPeriodSaleTax1
         Assert.True(oGroup.Visible)
