@@ -46,7 +46,7 @@ Partial Public Class Worksheet
         TabWorkSheet.TabPages(5).TabVisible = sForm.IndexOf("G") = 0
         TabWorkSheet.TabPages(6).TabVisible = b401A
         TabWorkSheet.SelectedIndex = 0
-        EB1150.Visible = oClient.FILING_TYPE = "Quarterly With Prepayment" Or oClient.FILING_TYPE = "Fiscal Year Ended June 30" Or oClient.FILING_TYPE = "Calendar Year"
+        EB1150.Visible = HasPrepayments()
         lbSingleOrMulti.Text = IIf(oClient.IS_SINGLE = "NO", "SALES TAX PREPARATION FOR MULTIPLE LOCATIONS", "SALES TAX PREPARATION FOR SINGLE LOCATION")
         grColA.Visible = isApril01Period
 
@@ -73,6 +73,9 @@ Partial Public Class Worksheet
         If strTAX_RETURN_ID = "" Then
             oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = "1"
             oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue = "1"
+            ' A new return's prepayments are 0: the prepayment boxes hold numbers.
+            txt_TAXRETURN_1STPREPAYMENT.Value = 0
+            txt_TAXRETURN_2NDPREPAYMENT.Value = 0
         End If
         UGB_PAYMENT_OPTION_1ST_1.Checked = oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue <> "2"
         UGB_PAYMENT_OPTION_1ST_2.Checked = oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = "2"
@@ -202,6 +205,11 @@ Partial Public Class Worksheet
         Return Mid(sCode, InStr(1, sCode, "-" & RalbeRio.MainForm.GetQUARTER_ID(sPeriod)) - 3, 3)
     End Function
 
+    ''' <summary>The 1150 prepayments: quarterly filers with prepayment and yearly filers.</summary>
+    Private Function HasPrepayments() As Boolean
+        Return oClient.FILING_TYPE = "Quarterly With Prepayment" Or oClient.FILING_TYPE = "Fiscal Year Ended June 30" Or oClient.FILING_TYPE = "Calendar Year"
+    End Function
+
     Private Function GetMasterLOCATION_ID() As String
         Dim oRow As DataRow = oDBTools.LoadToDataRow("LOCATION", "LOCATION_ID", "CLIENT_ID=@p0 and MASTER='YES'", oClient.CLIENT_ID)
         Return If(oRow Is Nothing, "", oRow(0) & "")
@@ -273,7 +281,7 @@ Partial Public Class Worksheet
             Case "mnuForm501-TKPaperForm", "mnuForm501-TK_1PaperForm", "mnuForm501-TK_2PaperForm"
                 ViewTaxReturn("BOE-501-TK")
             Case "mnu1stPrepaymentPaperForm", "mnu2ndPrepaymentPaperForm"
-                FormWorkSheet2MainWorkSheet()
+                UiContextMenuPaperForm_Popup(sender, e)
                 oMainWorkSheet.i1150 = IIf(e.Command.Key = "mnu1stPrepaymentPaperForm", 1, 2)
                 ViewTaxReturn("BOE-1150")
             Case "mnuForm401"
@@ -285,7 +293,7 @@ Partial Public Class Worksheet
             Case "mnuForm501-TK", "mnuForm501-TK_1", "mnuForm501-TK_2"
                 EFileTaxReturn("BOE-501-TK")
             Case "mnu1stPrepaymentEfile", "mnu2ndPrepaymentEfile"
-                FormWorkSheet2MainWorkSheet()
+                UiContextMenuPaperForm_Popup(sender, e)
                 oMainWorkSheet.i1150 = IIf(e.Command.Key = "mnu1stPrepaymentEfile", 1, 2)
                 EFileTaxReturn("BOE-1150")
         End Select

@@ -95,7 +95,9 @@ Partial Public Class Worksheet
     Private Function EFileSalesTaxReturn() As SalesTaxReturnType
         Dim oReturn As New SalesTaxReturnType With {.TotalSales = EFileAmount("f1"), .PurchasesSubjectToUseTax = EFileAmount("f2"), _
             .TotalSalesAndPurchases = EFileAmount("f3"), .TotalDeductions = EFileAmount("f11"), .TransactionsSubjectToStateTax = EFileAmount("f12"), _
-            .Deduction = Enumerable.Range(0, 6).Select(Function(i) New DeductionType With {.name = i, .Value = EFileAmount("f" & (i + 4))}).ToArray}
+            .Deduction = {"f4", "f5", "f6", "f7", "f8", "f9", "s56", "s62", "s57", "s58"}.Select(Function(s, i) New DeductionType With {.name = i, _
+                .Value = EFileAmount(s) + IIf(s.StartsWith("s"), EFileAmount(s & "A"), 0)}).ToArray}
+        oReturn.OtherDeduction = OtherDeductions(EFileAmount("f10") - oReturn.Deduction.Skip(6).Sum(Function(o) o.Value))
         With oReturn
             If sMainForm = "BOE-401-EZ" Then
                 .TotalTax = EFileAmount("f13") : .NetTax = EFileAmount("f13") : .Prepayments = EFileAmount("f14") : .RemainingTax = EFileAmount("f15")
@@ -109,6 +111,22 @@ Partial Public Class Worksheet
             End If
         End With
         Return oReturn
+    End Function
+
+    ''' <summary>
+    ''' The rest of line 10 (its other deductions and B5): the worksheet's Other entries
+    ''' ("index\name\amount", index in StandardOtherDeductionNames), and what they leave unexplained
+    ''' as a service deduction.
+    ''' </summary>
+    Private Function OtherDeductions(ByVal dRest As Decimal) As OtherDeductionType()
+        Dim lstOther As New List(Of OtherDeductionType)
+        For Each sEntry As String In (oMainWorkSheet.Other & "").Replace("$", "").Split(New Char() {"#"c, ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+            Dim aParts() As String = sEntry.Split("\"c)
+            If aParts.Length > 2 AndAlso IsNumeric(aParts(0)) AndAlso IsNumeric(aParts(2)) Then lstOther.Add(New OtherDeductionType With {.name = CInt(aParts(0)), .Value = CDec(aParts(2))})
+        Next
+        dRest -= lstOther.Sum(Function(o) o.Value)
+        If dRest <> 0 Then lstOther.Add(New OtherDeductionType With {.name = StandardOtherDeductionNames.Service, .Value = dRest})
+        Return lstOther.ToArray
     End Function
 
     ''' <summary>A Schedule A row: its district, rate, amount (columns A5 and A6/A7) and tax.</summary>

@@ -42,7 +42,7 @@ Partial Public Class Worksheet
              "SUM(SALETAX.LINE_66) as LINE66 , " & _
              "SUM(SALETAX.LINE_67) as LINE67 , " & _
              "SUM(SALETAX.LINE_68) as LINE68 , " & _
-             "SUM(SALETAX.LINE_70_A) as LINE70 , " & _
+             "SUM(SALETAX.LINE_70) as LINE70 , " & _
              "SUM(SALETAX.LINE_72) as LINE72 , " & _
              "SUM(SaleTax.LINE_90) as LINE90 , " & _
              "SUM( SALETAX.LINE_1_A) as LINE01A  , " & _
@@ -63,7 +63,7 @@ Partial Public Class Worksheet
              "SUM(SALETAX.LINE_66_A) as LINE66A , " & _
              "SUM(SALETAX.LINE_67_A) as LINE67A , " & _
              "SUM(SALETAX.LINE_68_A) as LINE68A , " & _
-             "SUM(SALETAX.LINE_70_A_A) as LINE70A , " & _
+             "SUM(SALETAX.LINE_70_A) as LINE70A , " & _
              "SUM(SaleTax.LINE_90_A) As LINE90A ", _
              "LOCATION.LOCATION_ID = SALETAX.LOCATION_ID" & _
              " and LOCATION.MASTER='" & oClient.IS_SINGLE & _
@@ -102,9 +102,8 @@ Partial Public Class Worksheet
             Next
         End If
 
-        If EB1150.Visible Then
-            ' Both prepayment boxes must hold whole numbers while EB1150 is visible, because CInt
-            ' raises on blank text.
+        If HasPrepayments() Then
+            ' Both prepayment boxes hold whole numbers: a numeric box left empty holds 0 again.
             oMainWorkSheet.Prepayment1st = CInt(txt_TAXRETURN_1STPREPAYMENT.Text)
             oMainWorkSheet.Prepayment2nd = CInt(txt_TAXRETURN_2NDPREPAYMENT.Text)
             oMainWorkSheet.bAddPenalty1st = chk_TAXRETURN_CHK_1ST.Checked

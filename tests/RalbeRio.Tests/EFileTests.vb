@@ -80,6 +80,32 @@ Public Class EFileTests
     End Sub
 
     <Fact>
+    Public Sub APrepaymentOfAWorksheetNotYetSavedIsFiledWithItsAmount()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("9", "Apr-Jun")
+        oWorksheet.txt_TAXRETURN_1STPREPAYMENT.Text = "2500"
+        Assert.Equal(2500D, Value(Filing(EFile(oWorksheet, "mnu1stPrepaymentEfile")), "Amount"))
+    End Sub
+
+    <Fact>
+    Public Sub TheListedDeductionsAddUpToTheTotal()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Oct-Dec")
+        Dim oSheet As RalbeRio.WorkSheetSalesTax2 = RalbeRio.Worksheet.WorkSheetSalesTax2
+        oSheet.txt_SALETAX_LINE_1.Text = "20000"
+        oSheet.txt_SALETAX_LINE_54.Text = "1000"
+        oSheet.txt_SALETAX_LINE_90.Text = "3000"
+        oSheet.txt_SALETAX_LINE_56.Text = "2000"
+        Dim oFiling As Xml.XmlDocument = Filing(EFile(oWorksheet, "mnuForm401"))
+        Dim dListed As Decimal = 0
+        For Each sElement As String In {"Deduction", "OtherDeduction"}
+            For Each oNode As Xml.XmlNode In oFiling.GetElementsByTagName(sElement, "http://www.boe.ca.gov/ws/001")
+                dListed += Decimal.Parse(oNode.InnerText, Globalization.CultureInfo.InvariantCulture)
+            Next
+        Next
+        Assert.Equal(6000D, Value(oFiling, "TotalDeductions"))
+        Assert.Equal(6000D, dListed)
+    End Sub
+
+    <Fact>
     Public Sub AFilingTheServiceRefusesShowsItsErrors()
         Dim sText As String = EFile(OpenWorksheet("1", "January"), "mnuForm401")
         Assert.Contains("The filing was not accepted.", sText)

@@ -20,11 +20,30 @@ Public Class PrintTests
         Assert.Equal("Golden Poppy Cafe", oFields("BusinessName"))
         Assert.Equal("121,500.00", oFields("f3"))
         Assert.Equal(oFields("f19").Replace(",", ""), oDBTools.LoadToDataRow("TAXRETURN", "LINE_19", "TAX_RETURN_ID=1")(0).ToString & ".00")
+        ' Printing is no change of the worksheet: Close asks nothing.
+        oWorksheet.cmdClose.PerformClick()
+        Assert.True(oWorksheet.IsDisposed Or Not oWorksheet.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub PrepaymentsReachTheReturnFromAnyTabAndABlankBoxHoldsZero()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("3", "Jan-Mar")
+        oWorksheet.TabWorkSheet.SelectedIndex = 2
+        CloseNextPdfViewer()
+        oWorksheet.UiButton4.PerformClick()
+        Assert.Equal("6,000.00", ReadPdfFields(ShownPdf)("f22"))
+        CloseWorksheet()
+        oWorksheet = OpenWorksheet("5", "CalendarYear")
+        oWorksheet.txt_TAXRETURN_1STPREPAYMENT.Text = ""
+        Raise(oWorksheet.txt_TAXRETURN_1STPREPAYMENT, "OnLeave")
+        CloseNextPdfViewer()
+        oWorksheet.UiButton4.PerformClick()
+        Assert.Equal("0.00", ReadPdfFields(ShownPdf)("f14"))
     End Sub
 
     <Theory>
     <InlineData("5", "CalendarYear", "mnuForm401-EZPaperForm", "BusinessName", "Redwood Books")>
-    <InlineData("2", "January", "mnuForm401-GSPaperForm", "f1", "96,000.00")>
+    <InlineData("2", "January", "mnuForm401-GSPaperForm", "f70C", "3,600.00")>
     <InlineData("2", "January", "mnuForm501-TKPaperForm", "Account1234", "TK ET 44 012345")>
     <InlineData("4", "May", "mnuForm401PaperForm", "MultiDistrict", "M")>
     <InlineData("3", "Jan-Mar", "mnu1stPrepaymentPaperForm", "f1", "3,000.00")>
