@@ -394,6 +394,8 @@ Namespace Janus.Windows.GridEX
             dgv.MultiSelect = False
             dgv.SelectionMode = DataGridViewSelectionMode.CellSelect
             dgv.BackgroundColor = SystemColors.Window
+            dgv.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.DisableResizing
+            FitRows()
             Controls.Add(dgv)
         End Sub
 
@@ -504,6 +506,22 @@ Namespace Janus.Windows.GridEX
         Public Property SelectionMode As SelectionMode
         Public Property SettingsKey As String
         Public Property VisualStyle As VisualStyle
+
+        ''' <summary>Rows and column headers as compact as the real grid's: the font's line and 4 pixels,
+        ''' so a grid sized for its rows (ScrollBars None) shows them all.</summary>
+        Private Sub FitRows()
+            Dim h As Integer = Font.Height + 4
+            dgv.RowTemplate.Height = h
+            dgv.ColumnHeadersHeight = h
+            For Each r As DataGridViewRow In dgv.Rows
+                r.Height = h
+            Next
+        End Sub
+
+        Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
+            MyBase.OnFontChanged(e)
+            FitRows()
+        End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
@@ -718,6 +736,22 @@ Namespace Janus.Windows.GridEX
             If Not Object.Equals(editValue, dgv(e.ColumnIndex, e.RowIndex).Value) Then
                 RaiseEvent CellUpdated(Me, New ColumnActionEventArgs(RootTable.Columns(e.ColumnIndex)))
             End If
+        End Sub
+
+        ''' <summary>Draws the text of a cell itself: the DataGridView leaves out the text of a row
+        ''' as compact as these (see FitRows) for want of room.</summary>
+        Private Sub dgv_CellPainting(ByVal sender As Object, ByVal e As DataGridViewCellPaintingEventArgs) Handles dgv.CellPainting
+            If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse Not TypeOf dgv.Columns(e.ColumnIndex) Is DataGridViewTextBoxColumn Then Exit Sub
+            If dgv.IsCurrentCellInEditMode AndAlso dgv.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex) Then Exit Sub
+            e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+            If (e.PaintParts And DataGridViewPaintParts.ContentForeground) <> 0 Then
+                Dim flags As TextFormatFlags = TextFormatFlags.EndEllipsis Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix
+                If e.CellStyle.Alignment = DataGridViewContentAlignment.MiddleRight Then flags = flags Or TextFormatFlags.Right
+                Dim color As Color = If((e.State And DataGridViewElementStates.Selected) <> 0, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor)
+                Dim r As New Rectangle(e.CellBounds.X, e.CellBounds.Y, e.CellBounds.Width - 3, e.CellBounds.Height - 1)
+                TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), e.CellStyle.Font, r, color, flags)
+            End If
+            e.Handled = True
         End Sub
 
         Private Sub dgv_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles dgv.DataError
