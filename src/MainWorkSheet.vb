@@ -172,12 +172,15 @@ Public Class MainWorkSheet
     ''' "1\Bad debts\120.00#1\Returns\$30" gives "Bad debts 120.00, Returns 30".
     ''' </summary>
     Public Shared Function Other2PDF(ByVal sOther As String) As String
-        Dim lstEntries As New List(Of String)
-        For Each sEntry As String In (sOther & "").Replace("$", "").Split(New Char() {"#"c, ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
-            Dim aParts() As String = sEntry.Split("\"c)
-            If aParts.Length > 2 Then lstEntries.Add(Trim(aParts(1)) & " " & Trim(aParts(2)))
-        Next
-        Return String.Join(", ", lstEntries)
+        Return String.Join(", ", OtherEntries(sOther).Select(Function(a) Trim(a(1)) & " " & Trim(a(2))))
+    End Function
+
+    ''' <summary>
+    ''' The entries of the other deductions ("index\name\amount", joined by "#" or line breaks),
+    ''' each as its fields, without "$".
+    ''' </summary>
+    Public Shared Function OtherEntries(ByVal sOther As String) As IEnumerable(Of String())
+        Return (sOther & "").Replace("$", "").Split(New Char() {"#"c, ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries).Select(Function(s) s.Split("\"c)).Where(Function(a) a.Length > 2)
     End Function
 
     ''' <summary>

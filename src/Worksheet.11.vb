@@ -119,11 +119,8 @@ Partial Public Class Worksheet
     ''' as a service deduction.
     ''' </summary>
     Private Function OtherDeductions(ByVal dRest As Decimal) As OtherDeductionType()
-        Dim lstOther As New List(Of OtherDeductionType)
-        For Each sEntry As String In (oMainWorkSheet.Other & "").Replace("$", "").Split(New Char() {"#"c, ChrW(13), ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
-            Dim aParts() As String = sEntry.Split("\"c)
-            If aParts.Length > 2 AndAlso IsNumeric(aParts(0)) AndAlso IsNumeric(aParts(2)) Then lstOther.Add(New OtherDeductionType With {.name = CInt(aParts(0)), .Value = CDec(aParts(2))})
-        Next
+        Dim lstOther As List(Of OtherDeductionType) = MainWorkSheet.OtherEntries(oMainWorkSheet.Other).Where(Function(a) IsNumeric(a(0)) AndAlso IsNumeric(a(2))) _
+            .Select(Function(a) New OtherDeductionType With {.name = CInt(a(0)), .Value = CDec(a(2))}).ToList
         dRest -= lstOther.Sum(Function(o) o.Value)
         If dRest <> 0 Then lstOther.Add(New OtherDeductionType With {.name = StandardOtherDeductionNames.Service, .Value = dRest})
         Return lstOther.ToArray
