@@ -73,9 +73,6 @@ Partial Public Class Worksheet
         If strTAX_RETURN_ID = "" Then
             oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = "1"
             oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue = "1"
-            ' A new return's prepayments are 0: the prepayment boxes hold numbers.
-            txt_TAXRETURN_1STPREPAYMENT.Value = 0
-            txt_TAXRETURN_2NDPREPAYMENT.Value = 0
         End If
         UGB_PAYMENT_OPTION_1ST_1.Checked = oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue <> "2"
         UGB_PAYMENT_OPTION_1ST_2.Checked = oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue = "2"

@@ -11,7 +11,7 @@ Partial Public Class Worksheet
     Private Sub GEXSchT2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GEXSchT2.Click
         Dim currRow = GEXSchT1.CurrentRow
 
-        If GEXSchT2.Col >= 2 Or (GEXSchT1.Col = 1 And GEXSchT1.Row = 6) Then
+        If GEXSchT2.Col >= 2 Or (GEXSchT2.Col = 1 And GEXSchT2.Row = 6) Then
             GEXSchT2.AllowEdit = InheritableBoolean.True
         End If
     End Sub

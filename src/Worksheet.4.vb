@@ -103,9 +103,9 @@ Partial Public Class Worksheet
         End If
 
         If HasPrepayments() Then
-            ' Both prepayment boxes hold whole numbers: a numeric box left empty holds 0 again.
-            oMainWorkSheet.Prepayment1st = CInt(txt_TAXRETURN_1STPREPAYMENT.Text)
-            oMainWorkSheet.Prepayment2nd = CInt(txt_TAXRETURN_2NDPREPAYMENT.Text)
+            ' Both prepayment boxes hold whole numbers; an emptied box counts as 0.
+            oMainWorkSheet.Prepayment1st = CInt(IIf(txt_TAXRETURN_1STPREPAYMENT.Text.Trim = "", 0, txt_TAXRETURN_1STPREPAYMENT.Text))
+            oMainWorkSheet.Prepayment2nd = CInt(IIf(txt_TAXRETURN_2NDPREPAYMENT.Text.Trim = "", 0, txt_TAXRETURN_2NDPREPAYMENT.Text))
             oMainWorkSheet.bAddPenalty1st = chk_TAXRETURN_CHK_1ST.Checked
             oMainWorkSheet.bAddPenalty2nd = chk_TAXRETURN_CHK_2ND.Checked
         Else

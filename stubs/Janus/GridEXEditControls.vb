@@ -89,12 +89,6 @@ Namespace Janus.Windows.GridEX.EditControls
         Public Property AllowParentheses As TriState
         Public Property VisualStyle As VisualStyle
 
-        ''' <summary>A box left empty holds 0 again.</summary>
-        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
-            If Text.Trim = "" Then Value = 0
-            MyBase.OnLeave(e)
-        End Sub
-
         Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
             If Not Char.IsControl(e.KeyChar) AndAlso Not Char.IsDigit(e.KeyChar) AndAlso "-.,$()".IndexOf(e.KeyChar) < 0 Then e.Handled = True
             MyBase.OnKeyPress(e)

@@ -27,6 +27,14 @@ Public Class ScheduleTests
         Assert.Equal("50.00", oWorksheet.lblTotalSCHA2.Text)
         Assert.False(oWorksheet.cmdEFiling.Enabled)
         Assert.True(CBool(Rows(oWorksheet.GEXDistrictTax)(0).Cells("SELECT").Value))
+        ' An emptied A6/A7 adds no row.
+        oWorksheet.cmbLocalCode.Value = "370"
+        oWorksheet.txtA5.Text = "500"
+        oWorksheet.txtA6A7.Focus()
+        oWorksheet.txtA6A7.Text = ""
+        Raise(oWorksheet.txtA6A7, "OnLeave")
+        oWorksheet.cmdAddDistrictTax.PerformClick()
+        Assert.Equal("54,000.00", oWorksheet.lblTotalSCHA1.Text)
         oWorksheet.cmdSave.PerformClick()
         Assert.Equal(4, oDBTools.LoadToDataset("SCHA", "*", "TAX_RETURN_ID=4").Tables(0).Rows.Count)
         oWorksheet.txtTaxAreaSearch.Text = "Diego"
@@ -78,12 +86,14 @@ Public Class ScheduleTests
         oWorksheet.TabWorkSheet.SelectedIndex = 4
         EditCell(oWorksheet.GEXSchT1, 0, 2, "250")
         EditCell(oWorksheet.GEXSchT2, 1, 2, "75")
+        EditCell(oWorksheet.GEXSchT2, 6, 1, "7")
         oWorksheet.cmdSave.PerformClick()
         Dim dt As DataTable = oDBTools.LoadToDataset("SCHT", "ORDERID, COLUMNB", "TAX_RETURN_ID=1 order by ORDERID").Tables(0)
         Assert.Equal(16 + 7, dt.Rows.Count)
         Assert.Equal("101", dt.Rows(0)("ORDERID").ToString)
         Assert.Equal(250.0, CDbl(dt.Rows(0)("COLUMNB")))
         Assert.Equal("202", dt.Rows(17)("ORDERID").ToString)
+        Assert.Equal(7.0, CDbl(oDBTools.LoadToDataRow("SCHT", "COLUMNA", "TAX_RETURN_ID=1 and ORDERID=207")(0)))
         CloseWorksheet()
         oWorksheet = OpenWorksheet("1", "Jan-Mar")
         Assert.Equal(250.0, CDbl(Rows(oWorksheet.GEXSchT1)(0).Cells("COLUMN_B").Value))
