@@ -221,10 +221,10 @@ Public Class CPdfHeaderFooter
         Dim iSearch As Integer
         Dim strLocalCode As String = ""
         ' Longer codes hold several entries; this takes the 3 characters before "-" plus the
-        ' quarter ID, so "ABC-1,DEF-2" with quarter "2" gives "DEF".
+        ' quarter ID, so "ABC-1,DEF-2" with quarter "2" gives "DEF", and with quarter "3" gives "".
         If Len(strLocalCodeX) > 3 Then
             iSearch = InStr(1, strLocalCodeX, "-" & GetQuarterID)
-            strLocalCode = Mid(strLocalCodeX, iSearch - 3, 3)
+            If iSearch > 3 Then strLocalCode = Mid(strLocalCodeX, iSearch - 3, 3)
         Else
             strLocalCode = strLocalCodeX
         End If

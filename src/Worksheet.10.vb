@@ -192,14 +192,15 @@ Partial Public Class Worksheet
 
     ''' <summary>
     ''' The local code of a location in the quarter of a period: LOCAL_CODE holds either one code
-    ''' or one code per quarter, each followed by "-" and its QUARTER_ID.
+    ''' or one code per quarter, each followed by "-" and its QUARTER_ID ("" when the quarter has none).
     ''' </summary>
     Private Function GetLocalCode(ByVal LocationID As String, ByVal sPeriod As String) As String
         Dim oRow As DataRow = oDBTools.LoadToDataRow("LOCATION", "LOCAL_CODE", "LOCATION_ID=@p0", Val(LocationID))
         If oRow Is Nothing Then Return ""
         Dim sCode As String = oRow(0) & ""
         If Len(sCode) <= 3 Then Return sCode
-        Return Mid(sCode, InStr(1, sCode, "-" & RalbeRio.MainForm.GetQUARTER_ID(sPeriod)) - 3, 3)
+        Dim iSearch As Integer = InStr(1, sCode, "-" & RalbeRio.MainForm.GetQUARTER_ID(sPeriod))
+        Return If(iSearch > 3, Mid(sCode, iSearch - 3, 3), "")
     End Function
 
     ''' <summary>The 1150 prepayments: quarterly filers with prepayment and yearly filers.</summary>

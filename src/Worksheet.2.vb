@@ -305,6 +305,7 @@ Partial Public Class Worksheet
                         strSenderLocalCodeID = GetLocalCode(strLOCATION_ID, Period)
                         GetRate(strSenderLocalCodeID, strDistName)
                         strDistName = DistrictNameHandle(strDistName)
+                        ReDim cNewCount1(9), cNewCount2(9)
                         For j As Integer = 0 To GEXDistrictTax.RowCount - 1
                             ' Only selected districts count, and the sender's own local code is
                             ' left out.
@@ -426,12 +427,12 @@ Partial Public Class Worksheet
                 AddFS.txt_FUELSELLER_ACCOUNT.Text = GEXFuelSeller.GetValue("ACCOUNT")
             Else
                 ' With no supplier selected, the fields are prefilled from a supplier on this
-                ' location's return in an earlier period.
+                ' location's return in the latest earlier period.
                 Dim drPeriod As DataRow = oDBTools.LoadToDataRow("PERIOD", "NUM_MONTH", "PERIOD_ID='" & Replace(Period, "'", "''") & "'")
                 If Not drPeriod Is Nothing Then
                     drPeriod = oDBTools.LoadToDataRow("PERIOD, TAXRETURN, FUELSELLER", "TOP 1 FUELSALE_NAME, ACCOUNT", "PERIOD.PERIOD_ID = TAXRETURN.PERIOD_ID and PERIOD.NUM_MONTH < '" & Replace(drPeriod(0).ToString(), "'", "''") & "' " & _
                                 "and TAXRETURN.TAX_RETURN_ID = FUELSELLER.TAX_RETURN_ID " & _
-                                "and FUELSELLER.LOCATION_ID = " & strLOCATION_ID)
+                                "and FUELSELLER.LOCATION_ID = " & strLOCATION_ID & " order by PERIOD.NUM_MONTH desc")
                     If Not drPeriod Is Nothing Then
                         AddFS.txt_FUELSELLER_FUELSALE_NAME.Text = drPeriod("FUELSALE_NAME")
                         AddFS.txt_FUELSELLER_ACCOUNT.Text = drPeriod("ACCOUNT")

@@ -275,8 +275,9 @@ Partial Public Class Worksheet
 
             ' A code of three characters or fewer is used as is. Otherwise the three characters
             ' just before "-" plus the quarter id are used. For a code "abcde-" followed by the
-            ' quarter id, the match starts at 6, so three characters from position 3 give "cde".
-            hq = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')-3,3))"
+            ' quarter id, the match starts at 6, so three characters from position 3 give "cde". A
+            ' code with no entry for the quarter gives "".
+            hq = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,iif(instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')>3,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')-3,3),''))"
             ' The inner query works per location and the outer one sums per local code. Several
             ' locations with one code give a single row.
             sSQL = "select sum(sCOL_A5) as COL_A5, LOCAL_CODE_ID from (  select " & hq & " as LOCAL_CODE_ID, " & Col5 & " as sCOL_A5  from LOCATION, SALETAX " & _
@@ -337,7 +338,7 @@ Partial Public Class Worksheet
                         "- LINE_55_A - LINE_90_A - LINE_56_A - LINE_62_A  - LINE_57_A - LINE_58_A - LINE_59_A)*0.01"
         End If
 
-        Dim sTmp As String = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')-3,3))"
+        Dim sTmp As String = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,iif(instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')>3,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-" & RalbeRio.MainForm.GetQUARTER_ID(Period) & "')-3,3),''))"
 
         Dim dsrSchC As DataSet = _
          oDBTools.LoadToDataset("LOCATION, SALETAX", sTmp & " as LOCAL_CODE, SUB_OUTLET_NUMBER, ADDRESS, CITY,[STATE],ZIP_CODE, CITY_CODE, DISTRICT_CODE, " & Col4 & " as AMOUNT ", _

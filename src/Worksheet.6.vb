@@ -64,28 +64,28 @@ Partial Public Class Worksheet
             frmSalesTaxCalculator.chkFuelSales.Checked = False
         End If
 
-        If frmSalesTaxCalculator.ShowDialog() = DialogResult.OK Or 6 Then
+        If frmSalesTaxCalculator.ShowDialog() = DialogResult.OK Or frmSalesTaxCalculator.DialogResult = DialogResult.Yes Then
             Try
                 If frmSalesTaxCalculator.btnOKStatus Then
                     If frmSalesTaxCalculator.chkExcluded.Checked Then
-                        ' The calculator returns amounts as strings; "$" is stripped before
-                        ' Double.Parse. A parse failure jumps to the Catch, so lines already set
-                        ' keep their new values and the rest keep their old ones.
-                        WorkSheetSalesTax2.txt_SALETAX_LINE_1.Value = Double.Parse(frmSalesTaxCalculator.totalSales.Replace("$", "")) - Double.Parse(frmSalesTaxCalculator.taxInclude.Replace("$", ""))
+                        ' The calculator returns amounts as strings; "$" is stripped before CDbl,
+                        ' which reads a negative in parentheses. A failure jumps to the Catch, which
+                        ' tells the user that the transfer stopped.
+                        WorkSheetSalesTax2.txt_SALETAX_LINE_1.Value = CDbl(frmSalesTaxCalculator.totalSales.Replace("$", "")) - CDbl(frmSalesTaxCalculator.taxInclude.Replace("$", ""))
                         WorkSheetSalesTax2.txt_SALETAX_LINE_55.Value = 0
                     Else
-                        WorkSheetSalesTax2.txt_SALETAX_LINE_1.Value = Double.Parse(frmSalesTaxCalculator.totalSales.Replace("$", ""))
-                        WorkSheetSalesTax2.txt_SALETAX_LINE_55.Value = Double.Parse(frmSalesTaxCalculator.taxInclude.Replace("$", ""))
+                        WorkSheetSalesTax2.txt_SALETAX_LINE_1.Value = CDbl(frmSalesTaxCalculator.totalSales.Replace("$", ""))
+                        WorkSheetSalesTax2.txt_SALETAX_LINE_55.Value = CDbl(frmSalesTaxCalculator.taxInclude.Replace("$", ""))
                     End If
 
 
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_2.Value = Double.Parse(frmSalesTaxCalculator.totalPurchase.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_90.Value = Double.Parse(frmSalesTaxCalculator.nonTaxOther.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_50.Value = Double.Parse(frmSalesTaxCalculator.nonTaxLine_50.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_51.Value = Double.Parse(frmSalesTaxCalculator.nonTaxLine_51.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_52.Value = Double.Parse(frmSalesTaxCalculator.nonTaxLine_52.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_53.Value = Double.Parse(frmSalesTaxCalculator.nonTaxLine_53.Replace("$", ""))
-                    WorkSheetSalesTax2.txt_SALETAX_LINE_54.Value = Double.Parse(frmSalesTaxCalculator.nonTaxLine_54.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_2.Value = CDbl(frmSalesTaxCalculator.totalPurchase.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_90.Value = CDbl(frmSalesTaxCalculator.nonTaxOther.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_50.Value = CDbl(frmSalesTaxCalculator.nonTaxLine_50.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_51.Value = CDbl(frmSalesTaxCalculator.nonTaxLine_51.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_52.Value = CDbl(frmSalesTaxCalculator.nonTaxLine_52.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_53.Value = CDbl(frmSalesTaxCalculator.nonTaxLine_53.Replace("$", ""))
+                    WorkSheetSalesTax2.txt_SALETAX_LINE_54.Value = CDbl(frmSalesTaxCalculator.nonTaxLine_54.Replace("$", ""))
 
                     WorkSheetSalesTax2.txt_TAXRETURN_OTHER.Text = frmSalesTaxCalculator.txt_Other.Text
 
@@ -93,13 +93,13 @@ Partial Public Class Worksheet
 
                     ' Fuel and diesel sales are copied only while tab 5 is visible.
                     If TabWorkSheet.TabPages(5).TabVisible Then
-                        txt_LINE_70.Value = Double.Parse(frmSalesTaxCalculator.fuelSales.Replace("$", ""))
-                        txt_LINE_15.Value = Double.Parse(frmSalesTaxCalculator.dieselSales.Replace("$", ""))
+                        txt_LINE_70.Value = CDbl(frmSalesTaxCalculator.fuelSales.Replace("$", ""))
+                        txt_LINE_15.Value = CDbl(frmSalesTaxCalculator.dieselSales.Replace("$", ""))
 
                         isSectionD_Edit = False
                     End If
 
-                    txt_LINE_72.Value = Double.Parse(frmSalesTaxCalculator.PartialExemption_72.Replace("$", ""))
+                    txt_LINE_72.Value = CDbl(frmSalesTaxCalculator.PartialExemption_72.Replace("$", ""))
 
 
                     ' Saving comes after every line is filled, so any parse failure skips the
@@ -109,7 +109,7 @@ Partial Public Class Worksheet
 
                 End If
             Catch ex As Exception
-
+                MsgBox("The Sales Tax Calculator figures could not be transferred: " & ex.Message, MsgBoxStyle.Exclamation, "California Sales and Use Tax System 2015")
             End Try
             ' This runs whether or not the fill succeeded.
             If frmSalesTaxCalculator.fuelPuchased Then

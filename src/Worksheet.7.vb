@@ -330,7 +330,7 @@ Partial Public Class Worksheet
                         intDem += 1
                     End If
                 Next
-                oPDF.SetFormFieldValueByTitle("SCHB_Amount11", Format(Math.Round(dblTaxDueSchC, 0), "currency"))
+                oPDF.SetFormFieldValueByTitle("SCHB_Amount21", Format(Math.Round(dblTaxDueSchC, 0), "currency"))
             End If
 
             ' Reset again so Schedule C does not carry the Schedule B amounts.
@@ -338,7 +338,7 @@ Partial Public Class Worksheet
             '2-15-11 Print schedule C on PDF more than 1 page
             Dim octr As Integer = 0
             ' Only locations with MASTER='NO' are listed. Fields are numbered from 1 in row order,
-            ' and SCHC_Amount11 holds the total.
+            ' and SCHC_Amount16 holds the total.
             dsReturn = oDBTools.LoadToDataset("LOCATION INNER JOIN SALETAX ON LOCATION.LOCATION_ID = SALETAX.LOCATION_ID", "LOCATION.LOCATION_ID as LOCATION_ID,LINE_1,LINE_2,LINE_50,LINE_51,LINE_52,LINE_53,LINE_54,LINE_55,LINE_90,Address,SUB_OUTLET_NUMBER,CITY_CODE,DISTRICT_CODE,City,Zip_code", "MASTER='NO' and TAX_RETURN_ID =" & intIDReturnClient)
             For octr = 0 To dsReturn.Tables(0).Rows.Count - 1
                 With dsReturn.Tables(0).Rows(octr)
@@ -354,7 +354,7 @@ Partial Public Class Worksheet
                     dblTaxDueSchC += dblLine1 * 0.01
                 End With
             Next
-            oPDF.SetFormFieldValueByTitle("SCHC_Amount11", Format(Math.Round(dblTaxDueSchC, 0), "currency"))
+            oPDF.SetFormFieldValueByTitle("SCHC_Amount16", Format(Math.Round(dblTaxDueSchC, 0), "currency"))
         ElseIf (oClient.TAX_FORM.IndexOf("G") = 0) Then
             oPDF.SetFormFieldValueByTitle("PartialStateTax", Format(WorkSheetSalesTax2.txt_SALETAX_LINE_70.Value, "currency"))
             oPDF.SetFormFieldValueByTitle("15AdditionalPercent", Format(lblDieselRate2.Text, "currency"))
@@ -429,7 +429,7 @@ Partial Public Class Worksheet
 
         '3-04-09 check line 9 vs line 19
         If dblLine55 <> 0 And dblLine55 + Double.Parse(IIf(WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text = "", "0", WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text)) <> dblLine19 Then
-            If MsgBox("The amount on line 9 should be equal to the amount on the line 19. The difference is $" & (dblLine19 - dblLine55) & " should be reviewed." & Chr(13) & _
+            If MsgBox("The amount on line 9 should be equal to the amount on the line 19. The difference is $" & (dblLine19 - dblLine55 - Double.Parse(IIf(WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text = "", "0", WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text))) & " should be reviewed." & Chr(13) & _
                       "Please go the back to the worksheet or 'View / Print Tax Return' to make corrections" & Chr(13) & _
                       "Click 'OK' to continue OR 'Cancel' to return", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "Notice") = MsgBoxResult.Cancel Then
                 ' Cancel returns without saving or showing the PDF.

@@ -61,7 +61,7 @@ Partial Public Class Worksheet
             dLocalTax = 0.0
             dTotalLocalAmount = 0.0
             ' Slots 0..20 are allocated here, but the Other parsing below resizes both arrays to
-            ' each line's entry count.
+            ' the entry count of its lines, never dropping a filled slot.
             ReDim aSKU(20)
             ReDim iLocPaidTax(20)
             drRow = New DataSet()
@@ -154,11 +154,11 @@ Partial Public Class Worksheet
                         ' than three parts throws IndexOutOfRangeException, and a non-numeric
                         ' amount makes Double.Parse throw.
                         Dim sY() As String = sX.Trim.Split("#")
-                        ' The slot count follows the entry count of the current line. Resize keeps
-                        ' the values in slots that survive and adds empty slots when the line is
-                        ' longer.
-                        Array.Resize(aSKU, sY.Length)
-                        Array.Resize(iLocPaidTax, sY.Length)
+                        ' The slot count follows the entry count of the current line, but never drops
+                        ' a slot that an earlier line filled. Resize adds empty slots when the line
+                        ' is longer.
+                        Array.Resize(aSKU, Math.Max(sY.Length, Array.FindLastIndex(aSKU, Function(s) s <> "") + 1))
+                        Array.Resize(iLocPaidTax, aSKU.Length)
                         For iCol As Integer = 0 To sY.Length - 1
                             Dim sSKU() As String = sY(iCol).Split("\")
                             ' Slots are matched by column position, not by name. An entry is added

@@ -74,7 +74,7 @@ Partial Public Class Worksheet
 
     Private Sub txt_LINE_72_TextChanged(sender As Object, e As EventArgs) Handles txt_LINE_72.TextChanged
         If Val(txt_LINE_72.Text) <> 0 Then
-            txt_LINE_73.Text = CDbl(txt_LINE_72.Text) * CDbl(txt_Factor_72.Text)
+            txt_LINE_73.Text = txt_LINE_72.Value * Val(txt_Factor_72.Text)
         Else
             txt_LINE_73.Text = 0
         End If

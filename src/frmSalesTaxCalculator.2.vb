@@ -277,7 +277,7 @@ Partial Public Class frmSalesTaxCalculator
                 Case "January", "February", "March", "Jan-Mar"
                     tax_rate = "TAX_RATE_1"
                     effectDate = CDate("02/02/2015")
-                Case "April", "May", "June", "Apr-Jun"
+                Case "April", "May", "June", "Apr-Jun", "FiscalYear"
                     tax_rate = "TAX_RATE_2"
                     effectDate = CDate("04/04/2015")
                 Case "July", "August", "September", "Jul-Sep"
@@ -394,11 +394,10 @@ Partial Public Class frmSalesTaxCalculator
         ' Row 29 is only read when the grid has more than 30 rows, and its amount is added to row
         ' 13's amount.
         If grdGrossSales.RowCount > 30 Then
-            ' The "$" is removed before parsing. Parentheses are not removed here, unlike in
-            ' Puchases_update.
-            nonTaxOther = Format(Double.Parse(grdGrossSales.GetRow(13).Cells("Amount").Value.ToString.Replace("$", "")) + Double.Parse(grdGrossSales.GetRow(29).Cells("Amount").Value.ToString.Replace("$", "")), "currency")
+            ' The "$" is removed before CDbl, which reads a negative in parentheses.
+            nonTaxOther = Format(CDbl(grdGrossSales.GetRow(13).Cells("Amount").Value.ToString.Replace("$", "")) + CDbl(grdGrossSales.GetRow(29).Cells("Amount").Value.ToString.Replace("$", "")), "currency")
 
-            If Double.Parse(grdGrossSales.GetRow(29).Cells("Amount").Value.ToString.Replace("$", "")) <> 0 Then
+            If CDbl(grdGrossSales.GetRow(29).Cells("Amount").Value.ToString.Replace("$", "")) <> 0 Then
                 ' Entries in arrStringOther(index) are separated by "#". Trimming drops the
                 ' separator left at the start when the entry was empty.
                 arrStringOther(index) = arrStringOther(index) & "#27\Stateexcisetax\" & grdGrossSales.GetRow(29).Cells("Amount").Value
@@ -406,14 +405,14 @@ Partial Public Class frmSalesTaxCalculator
 
             End If
         Else
-            nonTaxOther = Format(Double.Parse(grdGrossSales.GetRow(13).Cells("Amount").Value.ToString.Replace("$", "")), "currency")
+            nonTaxOther = Format(CDbl(grdGrossSales.GetRow(13).Cells("Amount").Value.ToString.Replace("$", "")), "currency")
         End If
 
         txt_Other.Lines = arrStringOther
         taxInclude = grdTotalGrossSales.GetRow(5).Cells("Amount").Value
         nonTaxLine_50 = grdGrossSales.GetRow(8).Cells("Amount").Value
         ' The three amounts are summed as Doubles and stored in the string field.
-        nonTaxLine_51 = Double.Parse(grdGrossSales.GetRow(9).Cells("Amount").Value.ToString.Replace("$", "")) + Double.Parse(grdVending1.GetRow(6).Cells("Amount3").Value.ToString.Replace("$", "")) + Double.Parse(grdVending3.GetRow(2).Cells("Amount").Value.ToString.Replace("$", ""))
+        nonTaxLine_51 = CDbl(grdGrossSales.GetRow(9).Cells("Amount").Value.ToString.Replace("$", "")) + CDbl(grdVending1.GetRow(6).Cells("Amount3").Value.ToString.Replace("$", "")) + CDbl(grdVending3.GetRow(2).Cells("Amount").Value.ToString.Replace("$", ""))
         nonTaxLine_52 = grdGrossSales.GetRow(10).Cells("Amount").Value
         nonTaxLine_53 = grdGrossSales.GetRow(11).Cells("Amount").Value
         nonTaxLine_54 = grdGrossSales.GetRow(12).Cells("Amount").Value
@@ -425,7 +424,7 @@ Partial Public Class frmSalesTaxCalculator
 
             dieselSales = CStr(grdGrossSales.GetRow(33).Cells("Amount").Value)
         End If
-        PartialExemption_72 = grdGrossSales.GetRow(37).Cells("Amount").Value
+        PartialExemption_72 = Format(Amount(grdGrossSales, 37), "currency")
         Vending1Line1_1 = Double.Parse(grdVending1.GetRow(1).Cells("Amount1").Value.ToString.Replace("$", ""))
         Vending1Line1_2 = Double.Parse(grdVending1.GetRow(1).Cells("Amount2").Value.ToString.Replace("$", ""))
         ' An empty cell leaves the field's previous value in place. Percent cells have "%" removed
@@ -449,8 +448,8 @@ Partial Public Class frmSalesTaxCalculator
     Public Sub Puchases_update()
         Dim tax_Rate, TaxRateExemption, TaxRate As Double
         tax_Rate = Double.Parse(grdTotalPurchases.GetRow(2).Cells("Amount").Value.ToString.Replace("%", ""))
-        ' Parentheses are stripped, so an amount shown as "($50.00)" is read as 50.
-        TaxRate = Double.Parse(grdTotalPurchases.GetRow(1).Cells("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", ""))
+        ' CDbl reads an amount shown as "($50.00)" as -50.
+        TaxRate = CDbl(grdTotalPurchases.GetRow(1).Cells("Amount").Value.ToString.Replace("$", ""))
         TaxRateExemption = TaxRate * tax_Rate / 100
         grdTotalPurchases.GetRow(1).BeginEdit()
         grdTotalPurchases.GetRow(1).Cells("Amount").Value = Format(TaxRate, "currency")

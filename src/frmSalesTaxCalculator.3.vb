@@ -362,9 +362,10 @@ Partial Public Class frmSalesTaxCalculator
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        ' Closing transfers nothing to the worksheet.
+        ' Closing transfers nothing to the worksheet. The dialog answers Cancel, also when an earlier
+        ' transfer left it OK (Mono keeps the last answer of a form shown again).
         btnOKStatus = False
-        Me.Close()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     Private Sub btnGallons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGallons.Click

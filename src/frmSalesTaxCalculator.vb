@@ -688,10 +688,9 @@ Partial Public Class frmSalesTaxCalculator
         dTotalTaxRate = Double.Parse(grdTotalPurchases.GetRow(2).Cells.Item("Amount").Value.ToString.Replace("%", ""))
 
         Dim dTotalItemTaxDue, dtotalUsetax As Object
-        ' Only "$" and parentheses are stripped before parsing. Double.Parse accepts thousands
-        ' separators, so "$1,234.50" reads as 1234.5, and an amount shown as "($12.00)" is read as
-        ' 12.
-        dTotalItemTaxDue = Double.Parse(grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", ""))
+        ' Only "$" is stripped before CDbl, which accepts thousands separators and parentheses, so
+        ' "$1,234.50" reads as 1234.5 and an amount shown as "($12.00)" as -12.
+        dTotalItemTaxDue = CDbl(grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value.ToString.Replace("$", ""))
         ' The rate is a percent, so it is divided by 100. For example, 1,000.00 at 7.25 gives
         ' 72.50 use tax and 1,072.50 in total.
         dtotalUsetax = dTotalItemTaxDue * dTotalTaxRate / 100
@@ -705,21 +704,21 @@ Partial Public Class frmSalesTaxCalculator
         grdTotalPurchases.GetRow(4).Cells.Item("Amount").Value = Format(dtotalUsetax + dTotalItemTaxDue, "currency")
         Dim dMainTaxDue As Object, dMVTaxDue As Double
         ' Row 3 of grdTotalGrossSales is the "1. Total Gross Sales" line in both layouts.
-        dMainTaxDue = Math.Round(Double.Parse(grdTotalGrossSales.GetRow(3).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")))
+        dMainTaxDue = Math.Round(CDbl(grdTotalGrossSales.GetRow(3).Cells.Item("Amount").Value.ToString.Replace("$", "")))
         ' Row 14 is the nontaxable total and row 29 the diesel excise tax in the layout above.
         If grdGrossSales.RowCount > 25 Then
-            dMVTaxDue = Math.Round(Double.Parse(grdGrossSales.GetRow(14).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")) + Double.Parse(grdGrossSales.GetRow(29).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")))
+            dMVTaxDue = Math.Round(CDbl(grdGrossSales.GetRow(14).Cells.Item("Amount").Value.ToString.Replace("$", "")) + CDbl(grdGrossSales.GetRow(29).Cells.Item("Amount").Value.ToString.Replace("$", "")))
         Else
-            dMVTaxDue = Math.Round(Double.Parse(grdGrossSales.GetRow(14).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")))
+            dMVTaxDue = Math.Round(CDbl(grdGrossSales.GetRow(14).Cells.Item("Amount").Value.ToString.Replace("$", "")))
         End If
         If Worksheet.TabWorkSheet.TabPages.Item(5).TabVisible And Not isMainForm Then
             grdGrossSales.GetRow(6).BeginEdit()
 
-            grdGrossSales.GetRow(6).Cells.Item("Amount").Value = Format(Math.Round(Worksheet.WorkSheetSalesTax2.txtTotalTaxable_Line12.Value - Double.Parse(grdGrossSales.GetRow(22).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")) - Double.Parse(grdGrossSales.GetRow(33).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")) - Double.Parse(grdGrossSales.GetRow(37).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", ""))), "currency")
+            grdGrossSales.GetRow(6).Cells.Item("Amount").Value = Format(Math.Round(Worksheet.WorkSheetSalesTax2.txtTotalTaxable_Line12.Value - CDbl(grdGrossSales.GetRow(22).Cells.Item("Amount").Value.ToString.Replace("$", "")) - CDbl(grdGrossSales.GetRow(33).Cells.Item("Amount").Value.ToString.Replace("$", "")) - CDbl(grdGrossSales.GetRow(37).Cells.Item("Amount").Value.ToString.Replace("$", ""))), "currency")
             CalculateGrossSales(4, 2)
         Else
             grdGrossSales.GetRow(6).BeginEdit()
-            grdGrossSales.GetRow(6).Cells.Item("Amount").Value = Format(Math.Round(Worksheet.WorkSheetSalesTax2.txtTotalTaxable_Line12.Value, 0) - Double.Parse(grdGrossSales.GetRow(37).Cells.Item("Amount").Value.ToString.Replace("$", "").Replace("(", "").Replace(")", "")), "currency")
+            grdGrossSales.GetRow(6).Cells.Item("Amount").Value = Format(Math.Round(Worksheet.WorkSheetSalesTax2.txtTotalTaxable_Line12.Value, 0) - CDbl(grdGrossSales.GetRow(37).Cells.Item("Amount").Value.ToString.Replace("$", "")), "currency")
             CalculateGrossSales(4, 2)
         End If
 

@@ -15,6 +15,16 @@ Public Class CalculatorTests
         Return oGrid.GetRow(iRow).Cells("Amount").Value & ""
     End Function
 
+    ''' <summary>
+    ''' Runs oAction in the calculator that the worksheet's "enter data on the calculator" box
+    ''' opens, then takes the preference back.
+    ''' </summary>
+    Private Sub OnTheCalculator(ByVal oWorksheet As RalbeRio.Worksheet, ByVal oAction As Action(Of RalbeRio.frmSalesTaxCalculator))
+        WhenShown(Of RalbeRio.frmSalesTaxCalculator)(oAction)
+        Raise(oWorksheet.chkEnterOnSalesTaxCalc, "OnClick")
+        oMain.oDBTools.InsertSQL("Update PREPARER set ENTER_ON_CALCULATOR=false")
+    End Sub
+
     <Fact>
     Public Sub QuickCalculatorTakesTheTaxOutAtTheZipRateAndClears()
         Dim aSeen As New List(Of String)
@@ -87,6 +97,46 @@ Public Class CalculatorTests
         Assert.Equal("", LastMessage)
         Assert.Contains("27\Stateexcisetax\$100.00", RalbeRio.Worksheet.WorkSheetSalesTax2.txt_TAXRETURN_OTHER.Text)
         Assert.Equal(1, oWorksheet.TabWorkSheet.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub ANegativeAmountOfTheMinusRowsIsTransferred()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "August")
+        LastMessage = ""
+        OnTheCalculator(oWorksheet, Sub(f)
+                                        f.grdGrossSales.Focus()
+                                        f.grdGrossSales.Row = 13
+                                        f.grdGrossSales.Col = 2
+                                        Raise(f.grdGrossSales, "OnKeyPress", New KeyPressEventArgs("-"c))
+                                        EditCell(f.grdAmount, 1, 1, "500")
+                                        f.btnOK.PerformClick()
+                                    End Sub)
+        Assert.Equal("", LastMessage)
+        Assert.Equal(-500D, CDec(RalbeRio.Worksheet.WorkSheetSalesTax2.txt_SALETAX_LINE_90.Value))
+    End Sub
+
+    <Fact>
+    Public Sub AnAmountTheWorksheetCannotReadStopsTheTransferAndSaysSo()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "September")
+        LastMessage = ""
+        AnswerMessageBox("OK")
+        OnTheCalculator(oWorksheet, Sub(f)
+                                        EditCell(f.grdGrossSales, 8, 2, "")
+                                        f.btnOK.PerformClick()
+                                    End Sub)
+        Assert.Equal("California Sales and Use Tax System 2015", LastMessage)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheCalculatorLeavesSectionDOpenToTyping()
+        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("2", "April")
+        OnTheCalculator(oWorksheet, Sub(f) f.btnOK.PerformClick())
+        Raise(oWorksheet.grSectionD2, "OnEnter")
+        Assert.True(oWorksheet.txt_LINE_70.ReadOnly)
+        WhenShown(Of RalbeRio.frmSalesTaxCalculator)(Sub(f) f.cmdClose.PerformClick())
+        oWorksheet.btn_salesTaxCalc.PerformClick()
+        Raise(oWorksheet.grSectionD2, "OnEnter")
+        Assert.False(oWorksheet.txt_LINE_70.ReadOnly Or oWorksheet.txt_LINE_15.ReadOnly)
     End Sub
 
 End Class

@@ -72,13 +72,34 @@ Public Class PrintTests
     End Sub
 
     <Fact>
+    Public Sub AMasterLocalCodeWithNoEntryForTheQuarterPrintsWithNoDistrict()
+        SetData("update LOCATION set LOCAL_CODE=@p0 where LOCATION_ID=15", "012-1,013-2")
+        Try
+            Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("9", "Jul-Sep")
+            CloseNextPdfViewer()
+            oWorksheet.UiButton4.PerformClick()
+            Assert.Equal("Bayview Garden Supply", ReadPdfFields(ShownPdf)("BusinessName"))
+        Finally
+            SetData("update LOCATION set LOCAL_CODE=@p0 where LOCATION_ID=15", "012-1,013-2,013-3,013-4")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EFilingReportOfAComputedReturn()
-        Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("3", "Jan-Mar")
-        CloseNextPdfViewer()
-        oWorksheet.cmdEFiling.PerformClick()
-        Assert.EndsWith("ReportEFiling401A_SCHB_SCHC.pdf", ShownPdf)
-        Assert.Equal("Efile Filing Report ", ShownTitle)
-        Assert.Equal("Coastal Hardware Co.", ReadPdfFields(ShownPdf)("CompanyName"))
+        ' One line of Other entries a location; the second location's line is the shorter.
+        SetData("update TAXRETURN set OTHER=@p0 where TAX_RETURN_ID=3", "1\Freight\100#2\Labor\200" & vbCrLf & "1\Freight\50")
+        Try
+            Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("3", "Jan-Mar")
+            CloseNextPdfViewer()
+            oWorksheet.cmdEFiling.PerformClick()
+            Assert.EndsWith("ReportEFiling401A_SCHB_SCHC.pdf", ShownPdf)
+            Assert.Equal("Efile Filing Report ", ShownTitle)
+            Dim oFields As Dictionary(Of String, String) = ReadPdfFields(ShownPdf)
+            Assert.Equal("Coastal Hardware Co.", oFields("CompanyName"))
+            Assert.Equal({"$350.00", "Freight", "$150.00", "Labor", "$200.00"}, {oFields("10_0Other"), oFields("10_1_1Other"), oFields("10_1Other"), oFields("10_2_1Other"), oFields("10_2Other")})
+        Finally
+            SetData("update TAXRETURN set OTHER=@p0 where TAX_RETURN_ID=3", "")
+        End Try
     End Sub
 
 End Class

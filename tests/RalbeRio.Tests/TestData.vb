@@ -14,6 +14,15 @@ Public Module TestData
         End If
         Return RalbeRio.My.MyProject.Forms.MainForm
     End Function
+
+    ''' <summary>Changes the data file for a test: sSQL with the values of its parameters @p0, @p1, ...</summary>
+    Public Sub SetData(ByVal sSQL As String, ByVal ParamArray aValues() As Object)
+        Dim oCommand As New Jet.JetCommand(sSQL, StartMainForm().oDBTools.Connection)
+        For i As Integer = 0 To aValues.Length - 1
+            oCommand.Parameters.AddWithValue("@p" & i, aValues(i))
+        Next
+        oCommand.ExecuteNonQuery()
+    End Sub
 End Module
 
 Public Module PdfFields
