@@ -428,8 +428,9 @@ Partial Public Class Worksheet
         End If
 
         '3-04-09 check line 9 vs line 19
-        If dblLine55 <> 0 And dblLine55 + Double.Parse(IIf(WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text = "", "0", WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text)) <> dblLine19 Then
-            If MsgBox("The amount on line 9 should be equal to the amount on the line 19. The difference is $" & (dblLine19 - dblLine55 - Double.Parse(IIf(WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text = "", "0", WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text))) & " should be reviewed." & Chr(13) & _
+        Dim dblRounding As Double = Double.Parse(IIf(WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text = "", "0", WorkSheetSalesTax2.txt_TAXRETURN_ROUNDING.Text))
+        If dblLine55 <> 0 And dblLine55 + dblRounding <> dblLine19 Then
+            If MsgBox("The amount on line 9 should be equal to the amount on the line 19. The difference is $" & (dblLine19 - dblLine55 - dblRounding) & " should be reviewed." & Chr(13) & _
                       "Please go the back to the worksheet or 'View / Print Tax Return' to make corrections" & Chr(13) & _
                       "Click 'OK' to continue OR 'Cancel' to return", MsgBoxStyle.Exclamation + MsgBoxStyle.OkCancel, "Notice") = MsgBoxResult.Cancel Then
                 ' Cancel returns without saving or showing the PDF.
