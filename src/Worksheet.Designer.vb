@@ -841,7 +841,7 @@ Partial Class Worksheet
         Me.txt_TAXRETURN_MONTH_LATE.Tag = "TAXRETURN-MONTH_LATE"
         Me.txt_TAXRETURN_MONTH_LATE.Text = "0"
         Me.txt_TAXRETURN_MONTH_LATE.Value = CType(0, SByte)
-        Me.txt_TAXRETURN_MONTH_LATE.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int8
+        Me.txt_TAXRETURN_MONTH_LATE.ValueType = Janus.Windows.GridEX.NumericEditValueType.SByte
         Me.txt_TAXRETURN_MONTH_LATE.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2003
         '
         'Label63
@@ -879,7 +879,7 @@ Partial Class Worksheet
         Me.txt_TAXRETURN_MONTH_LATE_501TK.Tag = "TAXRETURN-MONTH_LATE_501TK"
         Me.txt_TAXRETURN_MONTH_LATE_501TK.Text = "0"
         Me.txt_TAXRETURN_MONTH_LATE_501TK.Value = CType(0, SByte)
-        Me.txt_TAXRETURN_MONTH_LATE_501TK.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int8
+        Me.txt_TAXRETURN_MONTH_LATE_501TK.ValueType = Janus.Windows.GridEX.NumericEditValueType.SByte
         Me.txt_TAXRETURN_MONTH_LATE_501TK.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2003
         '
         'Label62

@@ -641,7 +641,7 @@ Partial Class Worksheet
         Me.txtAmount.TabIndex = 2
         Me.txtAmount.Text = "0"
         Me.txtAmount.Value = CType(0, Short)
-        Me.txtAmount.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int
+        Me.txtAmount.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int16
         Me.txtAmount.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2003
         '
         'cmbCode

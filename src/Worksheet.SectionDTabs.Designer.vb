@@ -17,7 +17,7 @@ Partial Public Class Worksheet
         Me.txt_Diesel.Tag = ""
         Me.txt_Diesel.Text = "0"
         Me.txt_Diesel.Value = 0
-        Me.txt_Diesel.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_Diesel.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_Diesel.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'lblDieselRate
@@ -45,7 +45,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_15.Tag = ""
         Me.txt_LINE_15.Text = "0"
         Me.txt_LINE_15.Value = 0
-        Me.txt_LINE_15.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_15.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_15.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'Label12
@@ -106,7 +106,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_71.Tag = ""
         Me.txt_LINE_71.Text = "0"
         Me.txt_LINE_71.Value = 0
-        Me.txt_LINE_71.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_71.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_71.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'txt_LINE_70
@@ -122,7 +122,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_70.Tag = ""
         Me.txt_LINE_70.Text = "0"
         Me.txt_LINE_70.Value = CType(0, UInteger)
-        Me.txt_LINE_70.ValueType = Janus.Windows.GridEX.NumericEditValueType.DoubleWord
+        Me.txt_LINE_70.ValueType = Janus.Windows.GridEX.NumericEditValueType.UInt32
         Me.txt_LINE_70.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'lblDateColB
@@ -296,7 +296,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_71_A.Tag = ""
         Me.txt_LINE_71_A.Text = "0"
         Me.txt_LINE_71_A.Value = 0
-        Me.txt_LINE_71_A.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_71_A.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_71_A.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'txt_Factor_70_A
@@ -323,7 +323,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_70_A.Tag = ""
         Me.txt_LINE_70_A.Text = "0"
         Me.txt_LINE_70_A.Value = CType(0, UInteger)
-        Me.txt_LINE_70_A.ValueType = Janus.Windows.GridEX.NumericEditValueType.DoubleWord
+        Me.txt_LINE_70_A.ValueType = Janus.Windows.GridEX.NumericEditValueType.UInt32
         Me.txt_LINE_70_A.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'txt_LINE_70_C
@@ -340,7 +340,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_70_C.Tag = ""
         Me.txt_LINE_70_C.Text = "0"
         Me.txt_LINE_70_C.Value = 0
-        Me.txt_LINE_70_C.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_70_C.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_70_C.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'Label36
@@ -377,7 +377,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_71_C.Tag = ""
         Me.txt_LINE_71_C.Text = "0"
         Me.txt_LINE_71_C.Value = 0
-        Me.txt_LINE_71_C.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_71_C.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_71_C.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'Label40
@@ -516,7 +516,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_73.Tag = ""
         Me.txt_LINE_73.Text = "0"
         Me.txt_LINE_73.Value = 0
-        Me.txt_LINE_73.ValueType = Janus.Windows.GridEX.NumericEditValueType.BigInteger
+        Me.txt_LINE_73.ValueType = Janus.Windows.GridEX.NumericEditValueType.Int32
         Me.txt_LINE_73.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'txt_Factor_72
@@ -543,7 +543,7 @@ Partial Public Class Worksheet
         Me.txt_LINE_72.Tag = ""
         Me.txt_LINE_72.Text = "0"
         Me.txt_LINE_72.Value = CType(0, UInteger)
-        Me.txt_LINE_72.ValueType = Janus.Windows.GridEX.NumericEditValueType.DoubleWord
+        Me.txt_LINE_72.ValueType = Janus.Windows.GridEX.NumericEditValueType.UInt32
         Me.txt_LINE_72.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
         'Label51

@@ -133,12 +133,11 @@ Namespace Janus.Windows.GridEX
     Public Enum NumericEditValueType
         [Decimal]
         [Double]
-        Int
-        Int8
+        [SByte]
+        Int16
+        Int32
         Int64
         UInt32
-        BigInteger
-        DoubleWord
     End Enum
 
     ''' <summary>A grid's columns, as text (format at the top of this file).</summary>
