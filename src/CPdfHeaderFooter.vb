@@ -14,8 +14,8 @@ Public Class CPdfHeaderFooter
     ''' oMainForm must be set first, because the default-value methods read it for the period, local
     ''' code and tax code.
     ''' </summary>
-    Public Sub New(ByVal MainForm As CMainForm)
-        oMainForm = MainForm
+    Public Sub New(ByVal oForm As CMainForm)
+        oMainForm = oForm
         GetClientInformation()
         GetClientDefaultValues()
         GetFirmInformation()
@@ -26,7 +26,7 @@ Public Class CPdfHeaderFooter
         GetPeriodDefaultValues()
         ' Keeps all but the first four characters of the form ID, so a 7-character ID gives its
         ' last 3.
-        FormName = Right(MainForm.MainFormID, Len(MainForm.MainFormID) - 4)
+        FormName = Right(oForm.MainFormID, Len(oForm.MainFormID) - 4)
         TaxRate = GetTaxRate(GetLocalCode)
         ' Adds a fixed 7.25 to the local rate in percent; a local rate of 0.01 gives "8.25%".
         lblTaxRateA = Format(GetTaxRate(GetLocalCode) * 100 + 7.25, "##0.00") & "%"
@@ -144,8 +144,8 @@ Public Class CPdfHeaderFooter
     Private Sub GetPeriodDefaultValues()
         Dim Row As DataRow
         Dim i As Byte
-        Dim int As Byte = 7
-        Dim dFrom, dTo, dTypeDate As Date
+        Dim bInterestPercent As Byte = 7
+        Dim dFrom, dTo, dDayAfterDue As Date
         ' For "FormApplication" no period row is read, and the period fields stay Nothing.
         If oMainForm.PeriodID <> "FormApplication" Then
             Row = PeriodTable.Rows(0)
@@ -153,23 +153,23 @@ Public Class CPdfHeaderFooter
             PeriodFor = Row("STR_FOR")
             PeriodNumMonth = Row("NUM_MONTH")
             PeriodSubZipcode = Row("SUB_ZIPCODE")
-            int = Row("INTEREST")
+            bInterestPercent = Row("INTEREST")
             ' aInterest is read as rows of three (from date, to date, percent), so Length / 3 is
             ' the row count; a later matching row overrides an earlier one.
             For i = 0 To aInterest.Length / 3 - 1
                 dFrom = aInterest(i, 0)
                 dTo = aInterest(i, 1)
                 ' The day after the due date is tested against inclusive bounds.
-                dTypeDate = Row("STR_DUE")
-                dTypeDate = dTypeDate.AddDays(1)
-                If dTypeDate >= dFrom And dTypeDate <= dTo Then
-                    int = aInterest(i, 2)
+                dDayAfterDue = Row("STR_DUE")
+                dDayAfterDue = dDayAfterDue.AddDays(1)
+                If dDayAfterDue >= dFrom And dDayAfterDue <= dTo Then
+                    bInterestPercent = aInterest(i, 2)
                 End If
             Next
-            ' int is a Byte, so the percent is a whole number from 0 to 255; 7 gives "0.00583 (7%
-            ' DIVIDED BY 12)".
-            PeriodInterest = Math.Round((int / 12) * 0.01, 5) & " (" & int & "% DIVIDED BY 12)"
-            Interest = Math.Round((int / 12) * 0.01, 5)
+            ' bInterestPercent is a Byte, so the percent is a whole number from 0 to 255; 7 gives
+            ' "0.00583 (7% DIVIDED BY 12)".
+            PeriodInterest = Math.Round((bInterestPercent / 12) * 0.01, 5) & " (" & bInterestPercent & "% DIVIDED BY 12)"
+            Interest = Math.Round((bInterestPercent / 12) * 0.01, 5)
             FormT = oMainForm.FormT
             FormMultiDistrict = oMainForm.FormMultiDistrict
         End If

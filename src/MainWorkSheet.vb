@@ -1,6 +1,7 @@
 ''' <summary>
-''' The worksheet's figures as the tax forms take them. The Worksheet fills the fields; the
-''' 2PDF methods hand them to the form's calculator and write them into the form's PDF fields.
+''' The worksheet's figures as the tax forms take them. The Worksheet fills the fields;
+''' MainWorkSheet2Calculator hands them to the form's calculator and MainWorkSheet2PDF writes them
+''' into the form's PDF fields.
 ''' </summary>
 Public Class MainWorkSheet
     ''' <summary>
@@ -55,7 +56,7 @@ Public Class MainWorkSheet
     ''' (s01A for LINE01A), and the totals of the schedules, prepayments, penalties and late months
     ''' that the formula files name.
     ''' </summary>
-    Public Sub MainWorkSheet2PDF(ByVal oCalculator As Calculator)
+    Public Sub MainWorkSheet2Calculator(ByVal oCalculator As Calculator)
         Dim dSchA000, dSchAAdjust, dSchBTotal, dSchCTotal, dFuelPrepaid, dFuelGallons As Double
         For Each sLine As String In SaleTax.Keys
             oCalculator("s" & Mid(sLine, 5)) = Val(SaleTax(sLine) & "")

@@ -2,14 +2,14 @@ Imports System.IO
 
 Partial Public Class Worksheet
     Inherits System.Windows.Forms.Form
-#Region "Import Data from PDF"
+#Region "E-Filing Report of the computed return"
 
     ''' <summary>
-    ''' Builds the main form, writes the worksheet to PDF and, only when ShowMessage returns True,
-    ''' fills and shows the e-filing report. SaveLine19 and the isNewData reset run whether or not
+    ''' Builds the main form, hands the worksheet to the calculator and, only when ShowMessage
+    ''' returns True, fills and shows the e-filing report. SaveLine19 and the isNewData reset run whether or not
     ''' the report is shown, but not after any Exit Sub.
     ''' </summary>
-    Private Sub GetDataFromPDF()
+    Private Sub ShowEFilingReport()
         FormViewPDFPeriod = Period
         Dim sReportFileName As String
         Dim sformTitle As String = "Efile Filing Report "
@@ -37,34 +37,34 @@ Partial Public Class Worksheet
         ' Both calls run before the ShowMessage prompt and are not undone if the report is
         ' declined.
         ProcessSupplementForm()
-        oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
+        oMainWorkSheet.MainWorkSheet2Calculator(oCalculator)
         If ShowMessage() Then
             Dim sSupRow As String
-            Dim dLocalTaxTax_Rate As Double
+            Dim dLocalTaxRate As Double
             Dim dTotalLocalAmount As Double
-            Dim dTotalAmountSch1 As Double
+            Dim dTotalOther As Double
             Dim iReportRow As Integer
-            Dim dLocalCityCode As String
-            Dim drRow As DataSet
+            Dim strLocalCode As String
+            Dim dsLocations As DataSet
             Dim sCity As String
-            Dim aSKU() As String
+            Dim aOtherName() As String
             Dim dLocalTax As Double
             Dim dTotalDueSch1 As Double
-            Dim iLocPaidTax() As Double
+            Dim aOtherAmount() As Double
             Dim iRow As Integer
             Dim dKeep As Double
             dKeep = 0
             sCity = ""
-            dLocalCityCode = ""
-            dLocalTaxTax_Rate = 0.0
+            strLocalCode = ""
+            dLocalTaxRate = 0.0
             dTotalDueSch1 = 0.0
             dLocalTax = 0.0
             dTotalLocalAmount = 0.0
             ' Slots 0..20 are allocated here, but the Other parsing below resizes both arrays to
             ' the entry count of its lines, never dropping a filled slot.
-            ReDim aSKU(20)
-            ReDim iLocPaidTax(20)
-            drRow = New DataSet()
+            ReDim aOtherName(20)
+            ReDim aOtherAmount(20)
+            dsLocations = New DataSet()
             iReportRow = 0
             sformTitle = "Efile Filing Report "
             oPDF.UnlockKey("YOUR_QUICKPDF_UNLOCK_KEY")
@@ -138,59 +138,59 @@ Partial Public Class Worksheet
             oPDF.SetFormFieldValueByTitle("9SalesTax", Format(oCalculator("s55"), "currency"))
             oPDF.SetFormFieldValueByTitle("SectionDE", Format(oCalculator("s72"), "currency"))
             For iRow = 0 To 20
-                aSKU(iRow) = ""
-                iLocPaidTax(iRow) = 0
+                aOtherName(iRow) = ""
+                aOtherAmount(iRow) = 0
             Next
-            dTotalAmountSch1 = 0.0
+            dTotalOther = 0.0
             If oMainWorkSheet.Other.Trim.Length > 1 Then
                 ' Split receives vbCrLf as a String, but the .NET Framework 4.5 Split overloads
                 ' take Chars, so only the first character (CR) is used as the separator. Each
                 ' piece can therefore start with an LF, which the Trim calls below remove. Lines
                 ' of one character or fewer after trimming are skipped.
-                For Each sX As String In oMainWorkSheet.Other.Replace("$", "").Split(vbCrLf)
-                    If sX.Trim.Length > 1 Then
+                For Each sLine As String In oMainWorkSheet.Other.Replace("$", "").Split(vbCrLf)
+                    If sLine.Trim.Length > 1 Then
                         ' Each line holds "#"-separated entries, and each entry is "\"-separated
                         ' with the name at index 1 and the amount at index 2. An entry with fewer
                         ' than three parts throws IndexOutOfRangeException, and a non-numeric
                         ' amount makes Double.Parse throw.
-                        Dim sY() As String = sX.Trim.Split("#")
+                        Dim aEntries() As String = sLine.Trim.Split("#")
                         ' The slot count follows the entry count of the current line, but never drops
                         ' a slot that an earlier line filled. Resize adds empty slots when the line
                         ' is longer.
-                        Array.Resize(aSKU, Math.Max(sY.Length, Array.FindLastIndex(aSKU, Function(s) s <> "") + 1))
-                        Array.Resize(iLocPaidTax, aSKU.Length)
-                        For iCol As Integer = 0 To sY.Length - 1
-                            Dim sSKU() As String = sY(iCol).Split("\")
+                        Array.Resize(aOtherName, Math.Max(aEntries.Length, Array.FindLastIndex(aOtherName, Function(s) s <> "") + 1))
+                        Array.Resize(aOtherAmount, aOtherName.Length)
+                        For iCol As Integer = 0 To aEntries.Length - 1
+                            Dim aEntry() As String = aEntries(iCol).Split("\")
                             ' Slots are matched by column position, not by name. An entry is added
                             ' only when its slot is empty or already holds the same name.
-                            ' Otherwise it is dropped from both the slot and dTotalAmountSch1, so
+                            ' Otherwise it is dropped from both the slot and dTotalOther, so
                             ' 10_0Other always equals the sum of the accepted entries.
-                            If aSKU(iCol) = "" Or aSKU(iCol) = sSKU(1) Then
-                                aSKU(iCol) = sSKU(1)
-                                iLocPaidTax(iCol) += Double.Parse(sSKU(2))
-                                dTotalAmountSch1 += Double.Parse(sSKU(2))
+                            If aOtherName(iCol) = "" Or aOtherName(iCol) = aEntry(1) Then
+                                aOtherName(iCol) = aEntry(1)
+                                aOtherAmount(iCol) += Double.Parse(aEntry(2))
+                                dTotalOther += Double.Parse(aEntry(2))
                             End If
                         Next
                     End If
                 Next
             End If
             '******** Add Sort part Gross receipt in CA *********************************************************************
-            Array.Sort(aSKU, iLocPaidTax)
+            Array.Sort(aOtherName, aOtherAmount)
             ' The total and the "See attached statement" note appear only when Other is non-blank.
             If oMainWorkSheet.Other.Trim() <> "" Then
                 oPDF.SetFormFieldValueByTitle("10_1_0Other", "See attached statement")
-                oPDF.SetFormFieldValueByTitle("10_0Other", Format(dTotalAmountSch1, "currency"))
+                oPDF.SetFormFieldValueByTitle("10_0Other", Format(dTotalOther, "currency"))
             End If
 
             ' Field numbers start at 1, so slot 0 fills "10_1_1Other" and "10_1Other". Slots with
             ' a zero amount are skipped but still use up their number, so the filled rows can have
             ' gaps.
-            For iRow = 0 To aSKU.Length - 1
-                If iLocPaidTax(iRow) <> 0 Then
+            For iRow = 0 To aOtherName.Length - 1
+                If aOtherAmount(iRow) <> 0 Then
                     sCity = "10_" & (iRow + 1) & "_1Other"
-                    oPDF.SetFormFieldValueByTitle(sCity, aSKU(iRow))
+                    oPDF.SetFormFieldValueByTitle(sCity, aOtherName(iRow))
                     sCity = "10_" & (iRow + 1) & "Other"
-                    oPDF.SetFormFieldValueByTitle(sCity, Format(iLocPaidTax(iRow), "currency"))
+                    oPDF.SetFormFieldValueByTitle(sCity, Format(aOtherAmount(iRow), "currency"))
                 End If
             Next
             oPDF.SetFormFieldValueByTitle("11TotalDeductions", Format(oCalculator("f401SectionA"), "currency"))
@@ -298,15 +298,15 @@ Partial Public Class Worksheet
                         For i = 0 To GEXDistrictTax.RowCount - 1
                             If GEXDistrictTax.GetRow(i).Cells("SELECT").Value = True Then
                                 sCity = GEXDistrictTax.GetRow(i).Cells("DISTRICT_TAX_NAME").Value
-                                dLocalCityCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
-                                dLocalTaxTax_Rate = GetRate(dLocalCityCode)
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & dLocalCityCode)
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxTax_Rate)
+                                strLocalCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
+                                dLocalTaxRate = GetRate(strLocalCode)
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & strLocalCode)
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxRate)
                                 dLocalTax = GEXDistrictTax.GetRow(i).Cells("A2_A3_A5").Value
                                 dTotalLocalAmount += dLocalTax
-                                dTotalDueSch1 += dLocalTax * dLocalTaxTax_Rate
+                                dTotalDueSch1 += dLocalTax * dLocalTaxRate
                                 oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & iReportRow, Format(dLocalTax, "currency"))
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxTax_Rate, 0), "currency"))
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxRate, 0), "currency"))
                                 iReportRow += 1
                             End If
                         Next
@@ -325,23 +325,23 @@ Partial Public Class Worksheet
                         For i = 0 To GEXDistrictTax.RowCount - 1
                             If GEXDistrictTax.GetRow(i).Cells("SELECT").Value = True Then
                                 sCity = GEXDistrictTax.GetRow(i).Cells("DISTRICT_TAX_NAME").Value
-                                dLocalCityCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
-                                dLocalTaxTax_Rate = GetRate(dLocalCityCode)
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & dLocalCityCode)
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxTax_Rate)
+                                strLocalCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
+                                dLocalTaxRate = GetRate(strLocalCode)
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & strLocalCode)
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxRate)
                                 dLocalTax = 0
                                 ' The last SchA entry with a matching LocalCode wins. With no
                                 ' match the amount is 0, but the row is still printed.
                                 For Each sch As SchAStruct In oMainWorkSheet.SchA
-                                    If dLocalCityCode = sch.LocalCode Then
+                                    If strLocalCode = sch.LocalCode Then
                                         dLocalTax = sch.Col5
                                     End If
                                 Next
 
                                 dTotalLocalAmount += dLocalTax
-                                dTotalDueSch1 += dLocalTax * dLocalTaxTax_Rate
+                                dTotalDueSch1 += dLocalTax * dLocalTaxRate
                                 oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & iReportRow, Format(dLocalTax, "currency"))
-                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxTax_Rate, 0), "currency"))
+                                oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxRate, 0), "currency"))
                                 iReportRow += 1
                             End If
                         Next
@@ -354,14 +354,14 @@ Partial Public Class Worksheet
                 ElseIf oClient.TAX_FORM.Replace("V", "").IndexOf("E") = 0 Then
                     iReportRow = 1
                     dLocalTax = Double.Parse(oCalculator("f12"))
-                    dLocalCityCode = GetLocalCode(strLOCATION_ID, Period)
-                    dLocalTaxTax_Rate = GetRate(dLocalCityCode, sCity)
-                    dTotalDueSch1 += dLocalTax * dLocalTaxTax_Rate
+                    strLocalCode = GetLocalCode(strLOCATION_ID, Period)
+                    dLocalTaxRate = GetRate(strLocalCode, sCity)
+                    dTotalDueSch1 += dLocalTax * dLocalTaxRate
 
-                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & dLocalCityCode)
-                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxTax_Rate)
+                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & strLocalCode)
+                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxRate)
                     oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & iReportRow, Format(dLocalTax, "currency"))
-                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxTax_Rate, 0), "currency"))
+                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxRate, 0), "currency"))
                     iReportRow += 1
                     oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue21", Format(Math.Round(dTotalDueSch1, 0), "currency"))
                 End If
@@ -411,13 +411,13 @@ Partial Public Class Worksheet
                 ' This lists the client's non-master locations on this return, ordered by
                 ' sub-outlet number. Val turns an empty strTAX_RETURN_ID into 0, and the check
                 ' inside the loop then skips writing any row.
-                drRow = oDBTools.LoadToDataset("(CLIENT INNER JOIN LOCATION ON CLIENT.CLIENT_ID = LOCATION.CLIENT_ID) INNER JOIN SALETAX ON LOCATION.LOCATION_ID = SALETAX.LOCATION_ID", "ADDRESS, CITY,ZIP_CODE,LINE_1", "MASTER='NO' and CLIENT.CLIENT_ID=" & oClient.CLIENT_ID & " and TAX_RETURN_ID=" & Val(strTAX_RETURN_ID) & " order by SUB_OUTLET_NUMBER")
-                For i = 0 To drRow.Tables(0).Rows.Count - 1
+                dsLocations = oDBTools.LoadToDataset("(CLIENT INNER JOIN LOCATION ON CLIENT.CLIENT_ID = LOCATION.CLIENT_ID) INNER JOIN SALETAX ON LOCATION.LOCATION_ID = SALETAX.LOCATION_ID", "ADDRESS, CITY,ZIP_CODE,LINE_1", "MASTER='NO' and CLIENT.CLIENT_ID=" & oClient.CLIENT_ID & " and TAX_RETURN_ID=" & Val(strTAX_RETURN_ID) & " order by SUB_OUTLET_NUMBER")
+                For i = 0 To dsLocations.Tables(0).Rows.Count - 1
                     If strTAX_RETURN_ID <> "" Then
                         sCity = "Loca" & (i + 1) & "_Text"
-                        oPDF.SetFormFieldValueByTitle(sCity, drRow.Tables(0).Rows(i)("ADDRESS").ToString & ",  " & drRow.Tables(0).Rows(i)("CITY").ToString & ",  " & drRow.Tables(0).Rows(i)("ZIP_CODE").ToString)
+                        oPDF.SetFormFieldValueByTitle(sCity, dsLocations.Tables(0).Rows(i)("ADDRESS").ToString & ",  " & dsLocations.Tables(0).Rows(i)("CITY").ToString & ",  " & dsLocations.Tables(0).Rows(i)("ZIP_CODE").ToString)
                         sCity = "Loca" & (i + 1) & "_Amount"
-                        oPDF.SetFormFieldValueByTitle(sCity, Format(Math.Round(drRow.Tables(0).Rows(i)("Line_1"), 0), "currency"))
+                        oPDF.SetFormFieldValueByTitle(sCity, Format(Math.Round(dsLocations.Tables(0).Rows(i)("Line_1"), 0), "currency"))
 
                     End If
 
@@ -440,18 +440,18 @@ Partial Public Class Worksheet
                     ' empty grid, the code and the name stay "", so the SchA lookup finds no match
                     ' and the local tax stays 0.
                     sCity = GEXDistrictTax.GetRow(0).Cells("DISTRICT_TAX_NAME").Value
-                    dLocalCityCode = GEXDistrictTax.GetRow(0).Cells("LOCAL_CODE_ID").Value
+                    strLocalCode = GEXDistrictTax.GetRow(0).Cells("LOCAL_CODE_ID").Value
                 End If
 
                 For Each sch As SchAStruct In oMainWorkSheet.SchA
-                    If dLocalCityCode = sch.LocalCode Then
+                    If strLocalCode = sch.LocalCode Then
                         dLocalTax = CDbl(sch.Col5)
                     End If
                 Next
-                dLocalTaxTax_Rate = GetRate(dLocalCityCode)
-                dTotalDueSch1 = Math.Round(dLocalTax * dLocalTaxTax_Rate, 0)
+                dLocalTaxRate = GetRate(strLocalCode)
+                dTotalDueSch1 = Math.Round(dLocalTax * dLocalTaxRate, 0)
 
-                oPDF.SetFormFieldValueByTitle("18CityOf", sCity & " - " & dLocalCityCode)
+                oPDF.SetFormFieldValueByTitle("18CityOf", sCity & " - " & strLocalCode)
                 oPDF.SetFormFieldValueByTitle("18TotalDistrictTax", Format(oCalculator("f18"), "currency"))
                 With GEXFuelSeller
                     dTotarFuelPaid = 0
@@ -489,7 +489,7 @@ Partial Public Class Worksheet
                 End With
 
                 oPDF.SetFormFieldValueByTitle("20SelsTaxPrepaid", Format(oCalculator("f20"), "currency"))
-                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", dLocalTaxTax_Rate)
+                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", dLocalTaxRate)
                 oPDF.SetFormFieldValueByTitle("SCHG_Total_Gallons", Format(dTotalGallon, "###,##0"))
                 oPDF.SetFormFieldValueByTitle("Form501TK_TotalFeeDue", Format(Math.Round(dTotalGallon * 0.02, 0), "currency"))
                 oPDF.SetFormFieldValueByTitle("Form501TK_AccountNo", oHeaderFooter.Account1234_501TK)
@@ -508,25 +508,25 @@ Partial Public Class Worksheet
                 dLocalTax = 0.0
                 iReportRow = 1
                 ' No sort key is set in this branch, so rows follow the grid's current order.
-                ' After the loop, sCity, dLocalCityCode and dLocalTax hold the last selected row,
+                ' After the loop, sCity, strLocalCode and dLocalTax hold the last selected row,
                 ' and that row is what 18CityOf shows.
                 For i = 0 To GEXDistrictTax.RowCount - 1
                     If GEXDistrictTax.GetRow(i).Cells("SELECT").Value = True Then
                         sCity = GEXDistrictTax.GetRow(i).Cells("DISTRICT_TAX_NAME").Value
-                        dLocalCityCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
-                        dLocalTaxTax_Rate = GetRate(dLocalCityCode)
-                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & dLocalCityCode)
-                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxTax_Rate)
+                        strLocalCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
+                        dLocalTaxRate = GetRate(strLocalCode)
+                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & iReportRow, sCity & " - " & strLocalCode)
+                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & iReportRow, dLocalTaxRate)
                         dLocalTax = 0
                         For Each sch As SchAStruct In oMainWorkSheet.SchA
-                            If dLocalCityCode = sch.LocalCode Then
+                            If strLocalCode = sch.LocalCode Then
                                 dLocalTax = sch.Col5
                             End If
                         Next
 
-                        dTotalDueSch1 += dLocalTax * dLocalTaxTax_Rate
+                        dTotalDueSch1 += dLocalTax * dLocalTaxRate
                         oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & iReportRow, Format(dLocalTax, "currency"))
-                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxTax_Rate, 0), "currency"))
+                        oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & iReportRow, Format(Math.Round(dLocalTax * dLocalTaxRate, 0), "currency"))
                         iReportRow += 1
                     End If
                 Next
@@ -534,10 +534,10 @@ Partial Public Class Worksheet
                 ' 21 (Schedule A) and 16 (Schedule C).
                 oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue11", Format(Math.Round(dTotalDueSch1, 0), "currency"))
 
-                dLocalTaxTax_Rate = GetRate(dLocalCityCode)
-                dTotalDueSch1 = Math.Round(dLocalTax * dLocalTaxTax_Rate, 0)
+                dLocalTaxRate = GetRate(strLocalCode)
+                dTotalDueSch1 = Math.Round(dLocalTax * dLocalTaxRate, 0)
 
-                oPDF.SetFormFieldValueByTitle("18CityOf", sCity & " - " & dLocalCityCode)
+                oPDF.SetFormFieldValueByTitle("18CityOf", sCity & " - " & strLocalCode)
                 oPDF.SetFormFieldValueByTitle("18TotalDistrictTax", Format(oCalculator("f18"), "currency"))
                 With GEXFuelSeller
                     dTotarFuelPaid = 0
@@ -572,7 +572,7 @@ Partial Public Class Worksheet
                 End With
 
                 oPDF.SetFormFieldValueByTitle("20SelsTaxPrepaid", Format(oCalculator("f20"), "currency"))
-                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", dLocalTaxTax_Rate)
+                oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", dLocalTaxRate)
                 oPDF.SetFormFieldValueByTitle("SCHG_Total_Gallons", Format(dTotalGallon, "###,##0"))
                 oPDF.SetFormFieldValueByTitle("Form501TK_TotalFeeDue", Format(Math.Round(dTotalGallon * 0.02, 0), "currency"))
                 oPDF.SetFormFieldValueByTitle("Form501TK_AccountNo", oHeaderFooter.Account1234_501TK)

@@ -11,10 +11,9 @@ Partial Public Class Worksheet
 #Region "E-Filing Report "
 
     Private Sub cmdEFilingReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEFilingReport.Click
-        Dim oState As Double
+        Dim dblRate As Double
         Dim strLocalCode As String = ""
         Dim strTaxArea As String = ""
-        Dim dblRate As Double = 0
         Dim dblLocalTax As Double = 0
         Dim dblLine1 As Double = 0
         Dim dblTaxDueSchC As Double = 0
@@ -28,7 +27,7 @@ Partial Public Class Worksheet
         Dim dblRemainingTaxDue As Double
         Dim oRow As DataRow
         Dim strAddr As String
-        Dim charit As String
+        Dim sLine As String
         Dim OPeriod As String
         'Gasoline
         Dim dblTotalGasGallons As Double
@@ -153,9 +152,9 @@ Partial Public Class Worksheet
                 ' The OTHER text has every "$" removed and is split into lines on carriage return.
                 ' Each line is split on "#" into entries and each entry on "\". Element 1 is the
                 ' label, element 2 the amount, and element 0 is not read.
-                For Each charit In oRow.Item("OTHER").ToString.Replace("$", "").Split(Chr(13))
-                    If charit.Trim.Length > 1 Then
-                        For Each str As String In charit.Trim.Split("#")
+                For Each sLine In oRow.Item("OTHER").ToString.Replace("$", "").Split(Chr(13))
+                    If sLine.Trim.Length > 1 Then
+                        For Each str As String In sLine.Trim.Split("#")
                             Dim arr() As String = str.Split("\")
                             If strOther1 = "" Or strOther1 = arr(1) Then
                                 strOther1 = arr(1)
@@ -247,16 +246,16 @@ Partial Public Class Worksheet
                         If GEXDistrictTax.GetRow(i).Cells("SELECT").Value = True Then
                             strTaxArea = GEXDistrictTax.GetRow(i).Cells("DISTRICT_TAX_NAME").Value
                             strLocalCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
-                            oState = GetRate(strLocalCode)
+                            dblRate = GetRate(strLocalCode)
                             oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & intDem, strTaxArea & " - " & strLocalCode)
-                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, oState)
+                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, dblRate)
                             dblLocalTax = GEXDistrictTax.GetRow(i).Cells("A2_A3_A5").Value
                             ' The schedule total adds unrounded per-row tax while each row shows a
                             ' rounded amount, so the printed rows may not sum exactly to
                             ' SCHA1_TaxDue11. On this "M" path the total is not rounded either.
-                            dblTaxDueSchC += dblLocalTax * oState
+                            dblTaxDueSchC += dblLocalTax * dblRate
                             oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & intDem, Format(dblLocalTax, "currency"))
-                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * oState, 0), "currency"))
+                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * dblRate, 0), "currency"))
                             intDem += 1
                         End If
                     Next
@@ -267,9 +266,9 @@ Partial Public Class Worksheet
                         If GEXDistrictTax.GetRow(i).Cells("SELECT").Value = True Then
                             strTaxArea = GEXDistrictTax.GetRow(i).Cells("DISTRICT_TAX_NAME").Value
                             strLocalCode = GEXDistrictTax.GetRow(i).Cells("LOCAL_CODE_ID").Value
-                            oState = GetRate(strLocalCode)
+                            dblRate = GetRate(strLocalCode)
                             oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & intDem, strTaxArea & " - " & strLocalCode)
-                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, oState)
+                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, dblRate)
                             ' SALETAX is reloaded for every selected district.
                             dsReturn = oDBTools.LoadToDataset("SALETAX", "*", "TAX_RETURN_ID =" & intIDReturnClient)
                             dblLocalTax = 0
@@ -279,9 +278,9 @@ Partial Public Class Worksheet
                                                                 oRow.Item("LINE_54") - oRow.Item("LINE_55") - oRow.Item("LINE_90")
                                 End If
                             Next
-                            dblTaxDueSchC += dblLocalTax * oState
+                            dblTaxDueSchC += dblLocalTax * dblRate
                             oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & intDem, Format(dblLocalTax, "currency"))
-                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * oState, 0), "currency"))
+                            oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * dblRate, 0), "currency"))
                             intDem += 1
 
                         End If
@@ -304,12 +303,12 @@ Partial Public Class Worksheet
                     Next
 
 
-                    oState = GetRate(strLocalCode, strTaxArea)
-                    dblTaxDueSchC += dblLocalTax * oState
+                    dblRate = GetRate(strLocalCode, strTaxArea)
+                    dblTaxDueSchC += dblLocalTax * dblRate
                     oPDF.SetFormFieldValueByTitle("SCHA1_TaxArea" & intDem, strTaxArea & " - " & strLocalCode)
-                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, oState)
+                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate" & intDem, dblRate)
                     oPDF.SetFormFieldValueByTitle("SCHA1_LocalTax" & intDem, Format(dblLocalTax, "currency"))
-                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * oState, 0), "currency"))
+                    oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue" & intDem, Format(Math.Round(dblLocalTax * dblRate, 0), "currency"))
                     intDem += 1
                     oPDF.SetFormFieldValueByTitle("SCHA1_TaxDue11", Format(Math.Round(dblTaxDueSchC, 0), "currency")) '2-07-11
                 End If
@@ -365,8 +364,8 @@ Partial Public Class Worksheet
                 strTaxArea = GEXDistrictTax.GetRow(0).Cells("DISTRICT_TAX_NAME").Value
                 strLocalCode = GEXDistrictTax.GetRow(0).Cells("LOCAL_CODE_ID").Value
             End If
-            oState = GetRate(strLocalCode)
-            dblTaxDueSchC = Math.Round(dblTotalTaxable * oState, 0)
+            dblRate = GetRate(strLocalCode)
+            dblTaxDueSchC = Math.Round(dblTotalTaxable * dblRate, 0)
 
             oPDF.SetFormFieldValueByTitle("18CityOf", strTaxArea & " - " & strLocalCode)
             oPDF.SetFormFieldValueByTitle("18TotalDistrictTax", Format(dblTaxDueSchC, "currency"))
@@ -376,16 +375,15 @@ Partial Public Class Worksheet
             Dim dblTotalFuel As Double = 0
             Dim dblTotalDiesel As Double = 0 '2-22-10
             Dim dblTotalAircraft As Double = 0
-            Dim dblTotalTaxPaid As Double = 0
+            Dim dblTotalGallons As Double = 0
 
 
             For i As Integer = 0 To GEXFuelSeller.RowCount - 1
                 dblTotalFuel += GEXFuelSeller.GetRow(i).Cells("FUEL_PAID").Value
                 dblTotalDiesel += GEXFuelSeller.GetRow(i).Cells("DIESEL_PAID").Value
                 dblTotalAircraft += GEXFuelSeller.GetRow(i).Cells("AIRCRAFTJET_PAID").Value
-                ' Despite its name, dblTotalTaxPaid sums motor fuel and diesel gallons. Aircraft
-                ' jet gallons are not included.
-                dblTotalTaxPaid += GEXFuelSeller.GetRow(i).Cells("FUEL_PUR").Value + GEXFuelSeller.GetRow(i).Cells("DIESEL_PUR").Value 'Sum gasoline
+                ' Motor fuel and diesel gallons; aircraft jet gallons are not included.
+                dblTotalGallons += GEXFuelSeller.GetRow(i).Cells("FUEL_PUR").Value + GEXFuelSeller.GetRow(i).Cells("DIESEL_PUR").Value 'Sum gasoline
                 ' strTaxArea only holds field names here. Its district value was already written
                 ' to 18CityOf.
                 strTaxArea = "SCHG_Suppliers_Name" & (i + 1)
@@ -418,10 +416,10 @@ Partial Public Class Worksheet
                 oPDF.SetFormFieldValueByTitle("26TotalAmountDue", Format(dblNetTaxAmount, "currency"))
             End If
 
-            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", oState)
-            oPDF.SetFormFieldValueByTitle("SCHG_Total_Gallons", Format(dblTotalTaxPaid, "###,##0"))
+            oPDF.SetFormFieldValueByTitle("SCHA1_TaxRate", dblRate)
+            oPDF.SetFormFieldValueByTitle("SCHG_Total_Gallons", Format(dblTotalGallons, "###,##0"))
             ' The fee is 2% of the gallon total. Example: 10,000 gallons gives 200.
-            oPDF.SetFormFieldValueByTitle("Form501TK_TotalFeeDue", Format(Math.Round(dblTotalTaxPaid * 0.02, 0), "currency"))  '2-22-10
+            oPDF.SetFormFieldValueByTitle("Form501TK_TotalFeeDue", Format(Math.Round(dblTotalGallons * 0.02, 0), "currency"))  '2-22-10
             oPDF.SetFormFieldValueByTitle("Form501TK_AccountNo", oHeaderFooter.Account1234_501TK)
         Else
             Exit Sub

@@ -5,7 +5,7 @@ Partial Public Class Worksheet
     Private Sub cmdEFiling_Click(sender As Object, e As EventArgs) Handles cmdEFiling.Click
         UiContextMenuPaperForm_Popup(sender, e)
 
-        GetDataFromPDF()
+        ShowEFilingReport()
     End Sub
 
     Private Function CalcWorksheet() As Double
@@ -41,7 +41,7 @@ Partial Public Class Worksheet
         oCalculator = New Calculator(oMainForm.GetFormulaFilePath())
 
         ProcessSupplementForm()
-        oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
+        oMainWorkSheet.MainWorkSheet2Calculator(oCalculator)
 
         ' The result is calculator field f17 after the supplement and worksheet values have been
         ' applied.
@@ -85,15 +85,15 @@ Partial Public Class Worksheet
     Private Sub txtTaxAreaSearch_TextChanged(sender As Object, e As EventArgs) Handles txtTaxAreaSearch.TextChanged
         Dim strSearchTextAreaTax As String = ""
         Dim col As GridEXColumn
-        Dim objPersonCondition As GridEXFilterCondition
+        Dim oDistrictFilter As GridEXFilterCondition
 
         strSearchTextAreaTax = Me.txtTaxAreaSearch.Text.Trim()
 
         col = GEXDistrictTax.RootTable.Columns("DISTRICT_TAX_NAME")
         ' This matches district names containing the trimmed search text anywhere and replaces any
         ' earlier filter.
-        objPersonCondition = New GridEXFilterCondition(col, ConditionOperator.Contains, strSearchTextAreaTax)
-        GEXDistrictTax.RootTable.FilterCondition = objPersonCondition
+        oDistrictFilter = New GridEXFilterCondition(col, ConditionOperator.Contains, strSearchTextAreaTax)
+        GEXDistrictTax.RootTable.FilterCondition = oDistrictFilter
     End Sub
 
 End Class

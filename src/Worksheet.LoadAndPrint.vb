@@ -321,7 +321,7 @@ Partial Public Class Worksheet
         oHeaderFooter = New CPdfHeaderFooter(oMainForm)
         oCalculator = New Calculator(oMainForm.GetFormulaFilePath())
         ProcessSupplementForm()
-        oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
+        oMainWorkSheet.MainWorkSheet2Calculator(oCalculator)
     End Sub
 
     ''' <summary>

@@ -63,7 +63,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub UiButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculator.Click
+    Private Sub cmdCalculator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCalculator.Click
         Dim tWnd As Integer
 
         tWnd = FindWindow(vbNullString, "Calculator")
@@ -83,7 +83,7 @@ Partial Public Class Worksheet
         End If
     End Sub
 
-    Private Sub txt_SALETAX_LINE_55_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbDistricTaxHelp.MouseHover
+    Private Sub lbDistricTaxHelp_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbDistricTaxHelp.MouseHover
         Dim cText As Control = CType(sender, Control)
         Dim cName As String = cText.Name
     End Sub
@@ -276,18 +276,18 @@ Partial Public Class Worksheet
     ''' </summary>
     Private Function ShowMessage() As Boolean
         Dim blnValid As Boolean = True
-        Dim Line_3 As Integer
+        Dim Line_9 As Integer
         Dim Line_19 As Integer
         Dim Line_2 As Integer
         Dim Line_45 As Integer
-        Dim Rate As Integer
+        Dim Line_13 As Integer
         Dim Tax As SchAStruct
         Dim Line_A4 As Integer
         Dim Line_NoneLDC_A5 As Integer
         ' Math.Round without a mode rounds halves to even, while Line_2 rounds halves away from
         ' zero. So 82.5 becomes 82 here but 83 in Line_2, and that can leave a one-dollar
         ' difference in the checks below.
-        Line_3 = System.Math.Round(Me.oMainWorkSheet.SaleTax.Item("LINE55") + Me.oMainWorkSheet.SaleTax.Item("LINE55A"), 0)
+        Line_9 = System.Math.Round(Me.oMainWorkSheet.SaleTax.Item("LINE55") + Me.oMainWorkSheet.SaleTax.Item("LINE55A"), 0)
         Line_19 = Me.oCalculator.Item("f19")
         If isApril01Period Then
             ' Each part is rounded to whole dollars on its own before adding. For example, s02A =
@@ -302,46 +302,46 @@ Partial Public Class Worksheet
         Select Case Me.sMainForm
             Case "BOE-401-A"
                 If Line_2 <> 0 Then
-                    ' The check is skipped when Line_3 is zero. Otherwise Line_3 must equal
+                    ' The check is skipped when Line_9 is zero. Otherwise Line_9 must equal
                     ' Line_19 minus Line_2. Example: 500 - 83 needs 417.
-                    If Not (Line_3 = 0) And Not (Line_3 = Line_19 - Line_2) Then
-                        If MsgBox("The amount on line 9 of form 401-A should be equal to subtracting tax amount of line 2 from the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_2 - Line_3) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_19 - Line_2) Then
+                        If MsgBox("The amount on line 9 of form 401-A should be equal to subtracting tax amount of line 2 from the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_2 - Line_9) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If
                 Else
-                    If Not (Line_3 = 0) And Not (Line_3 = Line_19) Then
-                        If MsgBox("The amount on line 9 of form 401-A should be equal to the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_3) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_19) Then
+                        If MsgBox("The amount on line 9 of form 401-A should be equal to the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_9) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If
                 End If
             Case "BOE-401-GS"
                 If Line_2 <> 0 Then
-                    If Not (Line_3 = 0) And Not (Line_3 = Line_19 - Line_2) Then
-                        If MsgBox("The amount on line 9 of form 401-A should be equal to subtracting tax amount of line 2 from the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_2 - Line_3) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_19 - Line_2) Then
+                        If MsgBox("The amount on line 9 of form 401-A should be equal to subtracting tax amount of line 2 from the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_2 - Line_9) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If
                 Else
-                    If Not (Line_3 = 0) And Not (Line_3 = Line_19) Then
-                        If MsgBox("The amount on line 9 of form 401-GS should be equal to the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_3) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_19) Then
+                        If MsgBox("The amount on line 9 of form 401-GS should be equal to the amount on the line 19 ( box 55 ). The difference is $" & (Line_19 - Line_9) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If
                 End If
             Case "BOE-401-EZ"
-                ' Rate holds the f13 calculator value and stands in for Line_19 in the EZ checks.
-                Rate = Me.oCalculator("f13")
+                ' Line_13 holds the f13 calculator value and stands in for Line_19 in the EZ checks.
+                Line_13 = Me.oCalculator("f13")
                 If Line_2 <> 0 Then
-                    If Not (Line_3 = 0) And Not (Line_3 = Rate - Line_2) Then
-                        If MsgBox("The amount on line 9 of form 401-EZ should be equal to subtracting tax amount of line 2 from the amount on the line 13. The difference is $" & (Rate - Line_3 - Line_2) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_13 - Line_2) Then
+                        If MsgBox("The amount on line 9 of form 401-EZ should be equal to subtracting tax amount of line 2 from the amount on the line 13. The difference is $" & (Line_13 - Line_9 - Line_2) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If
                 Else
-                    If Not (Line_3 = 0) And Not (Line_3 = Rate) Then
-                        If MsgBox("The amount on line 9 of form 401-EZ should be equal to the amount on the line 13. The difference is $" & (Rate - Line_3) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
+                    If Not (Line_9 = 0) And Not (Line_9 = Line_13) Then
+                        If MsgBox("The amount on line 9 of form 401-EZ should be equal to the amount on the line 13. The difference is $" & (Line_13 - Line_9) & " should be reviewed." & vbCr & "Please go the back to the worksheet to make corrections" & vbCr & "Click 'OK' to continue OR 'Cancel' to return", vbOKCancel + vbQuestion + vbCritical, "Notice") = MsgBoxResult.Cancel Then
                             blnValid = False
                         End If
                     End If

@@ -38,7 +38,7 @@ Partial Public Class Worksheet
 
     End Sub
 
-    Private Sub txt_Diesel_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_LINE_15.TextChanged
+    Private Sub txt_LINE_15_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_LINE_15.TextChanged
         If Val(txt_LINE_15.Text) Then
             txt_Diesel.Text = CDbl(txt_LINE_15.Text) * dieselRate
         Else
@@ -112,7 +112,7 @@ Partial Public Class Worksheet
                 MsgBox("The Sales Tax Calculator figures could not be transferred: " & ex.Message, MsgBoxStyle.Exclamation, "California Sales and Use Tax System 2015")
             End Try
             ' This runs whether or not the fill succeeded.
-            If frmSalesTaxCalculator.fuelPuchased Then
+            If frmSalesTaxCalculator.fuelPurchased Then
                 TabWorkSheet.TabPages(1).Selected = True
             End If
         Else

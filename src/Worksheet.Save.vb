@@ -179,8 +179,8 @@ Partial Public Class Worksheet
     Private Sub SaveSchA()
         If Not TabWorkSheet.TabPages(2).TabVisible Then Exit Sub
         Dim currRow As Janus.Windows.GridEX.GridEXRow
-        Dim VendingA22 As String
-        Dim VendingA21 As String
+        Dim sColA5 As String
+        Dim sColA6A7 As String
         If strTAX_RETURN_ID <> "" Then
             oDBTools.UpdateSQL("delete * from SCHA where TAX_RETURN_ID = " & strTAX_RETURN_ID)
             Dim rowList As Janus.Windows.GridEX.GridEXRow()
@@ -189,13 +189,13 @@ Partial Public Class Worksheet
             rowList = GEXDistrictTax.GetRows
             For Each currRow In rowList
                 If currRow.Cells("SELECT").Value Then
-                    VendingA22 = IIf(IsDBNull(currRow.Cells("A2_A3_A5").Value), "0", currRow.Cells("A2_A3_A5").Value)
-                    VendingA22 = CInt(VendingA22)
+                    sColA5 = IIf(IsDBNull(currRow.Cells("A2_A3_A5").Value), "0", currRow.Cells("A2_A3_A5").Value)
+                    sColA5 = CInt(sColA5)
 
-                    VendingA21 = IIf(IsDBNull(currRow.Cells("A6_A7").Value), "0", currRow.Cells("A6_A7").Value)
-                    VendingA21 = CInt(VendingA21)
+                    sColA6A7 = IIf(IsDBNull(currRow.Cells("A6_A7").Value), "0", currRow.Cells("A6_A7").Value)
+                    sColA6A7 = CInt(sColA6A7)
 
-                    oDBTools.InsertSQL("insert into SCHA(TAX_RETURN_ID,LOCAL_CODE_ID,COL_A5,COL_A6A7) " & "values(" & strTAX_RETURN_ID & ",'" & Replace(currRow.Cells("LOCAL_CODE_ID").Value & "", "'", "''") & "'," & VendingA22 & "," & VendingA21 & ")")
+                    oDBTools.InsertSQL("insert into SCHA(TAX_RETURN_ID,LOCAL_CODE_ID,COL_A5,COL_A6A7) " & "values(" & strTAX_RETURN_ID & ",'" & Replace(currRow.Cells("LOCAL_CODE_ID").Value & "", "'", "''") & "'," & sColA5 & "," & sColA6A7 & ")")
                 End If
             Next
         End If

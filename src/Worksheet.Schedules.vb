@@ -33,7 +33,7 @@ Partial Public Class Worksheet
             Dim intIndex As Byte = 0
 
             Dim drCOUNTY_CODE As DataRow
-            Dim drSchb As DataRow
+            Dim drCounty As DataRow
             For Each drCOUNTY_CODE In dsCOUNTY.Tables(0).Rows
                 ' Both lists are ordered by code, so one index walks the SCHB rows in step with
                 ' the counties. Each match moves it on, and the loop stops once every SCHB row is
@@ -50,16 +50,16 @@ Partial Public Class Worksheet
             ' upsetting this loop.
             Dim drSorts() As DataRow = dsCOUNTY.Tables(0).Select("", "", DataViewRowState.CurrentRows)
             Dim drNewCOUNTY_CODE As DataRow
-            For Each drSchb In drSorts
-                If CType(drSchb("SELECT"), Boolean) Then
+            For Each drCounty In drSorts
+                If CType(drCounty("SELECT"), Boolean) Then
                     ' Values are copied into a fresh row before the old one is removed from the
                     ' table.
                     drNewCOUNTY_CODE = dsCOUNTY.Tables(0).NewRow()
-                    drNewCOUNTY_CODE("SELECT") = drSchb("SELECT")
-                    drNewCOUNTY_CODE("COUNTY_CODE") = drSchb("COUNTY_CODE")
-                    drNewCOUNTY_CODE("COUNTY_NAME") = drSchb("COUNTY_NAME")
-                    drNewCOUNTY_CODE("AMOUNT") = drSchb("AMOUNT")
-                    dsCOUNTY.Tables(0).Rows.Remove(drSchb)
+                    drNewCOUNTY_CODE("SELECT") = drCounty("SELECT")
+                    drNewCOUNTY_CODE("COUNTY_CODE") = drCounty("COUNTY_CODE")
+                    drNewCOUNTY_CODE("COUNTY_NAME") = drCounty("COUNTY_NAME")
+                    drNewCOUNTY_CODE("AMOUNT") = drCounty("AMOUNT")
+                    dsCOUNTY.Tables(0).Rows.Remove(drCounty)
                     ' Each selected row goes to position 0, so selected counties end up at the top
                     ' in reverse code order. For example, codes 3, 7 and 9 show as 9, 7, 3.
                     dsCOUNTY.Tables(0).Rows.InsertAt(drNewCOUNTY_CODE, 0)
@@ -166,10 +166,10 @@ Partial Public Class Worksheet
             ' Looks for this client's latest return in an earlier period. If the current period is
             ' not found, Num_month is empty.
             drPeriod = oDBTools.LoadToDataRow("TAXRETURN, PERIOD", "top 1 TAX_RETURN_ID, PERIOD.PERIOD_ID", "PERIOD.PERIOD_ID=TAXRETURN.PERIOD_ID and PERIOD.NUM_MONTH<'" & Replace(Num_month, "'", "''") & "' and TAXRETURN.CLIENT_ID=" & oClient.CLIENT_ID & " order by PERIOD.NUM_MONTH desc")
-            Dim strPeriodID1 As String = ""
-            If Not drPeriod Is Nothing Then strPeriodID1 = drPeriod(0)
-            If strPeriodID1 <> "" Then
-                drCoverLetter = oDBTools.LoadToDataRow("COVERLETTER", "NGAY, DEAR", "TAX_RETURN_ID=" & strPeriodID1)
+            Dim strLastTaxReturnID As String = ""
+            If Not drPeriod Is Nothing Then strLastTaxReturnID = drPeriod(0)
+            If strLastTaxReturnID <> "" Then
+                drCoverLetter = oDBTools.LoadToDataRow("COVERLETTER", "NGAY, DEAR", "TAX_RETURN_ID=" & strLastTaxReturnID)
                 If Not drCoverLetter Is Nothing Then
                     NGAY.Text = drCoverLetter("NGAY")
                     DEAR.Text = drCoverLetter("DEAR")
@@ -261,7 +261,7 @@ Partial Public Class Worksheet
             Next
         End If
     End Sub
-    Private Sub cboLocalCode_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLocalCode.ValueChanged
+    Private Sub cmbLocalCode_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbLocalCode.ValueChanged
         lbDistrictTaxArea.Text = ""
         txtA5.Text = ""
         txtA6A7.Text = ""
@@ -281,7 +281,7 @@ Partial Public Class Worksheet
     ' Sum count of district by city into list
     Private Sub cmdAddDistrictTax_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddDistrictTax.Click
 
-        Dim cNewCount1(9) As String, cNewCount2(9) As Double
+        Dim aCountyName(9) As String, aCountyAmount(9) As Double
         Dim strDistrictName As String, strSenderLocalCodeID As String
         Dim drLocalCodeZipCode As DataRow, strDistName As String, drLocalCode As DataRow
 
@@ -305,7 +305,7 @@ Partial Public Class Worksheet
                         strSenderLocalCodeID = GetLocalCode(strLOCATION_ID, Period)
                         GetRate(strSenderLocalCodeID, strDistName)
                         strDistName = DistrictNameHandle(strDistName)
-                        ReDim cNewCount1(9), cNewCount2(9)
+                        ReDim aCountyName(9), aCountyAmount(9)
                         For j As Integer = 0 To GEXDistrictTax.RowCount - 1
                             ' Only selected districts count, and the sender's own local code is
                             ' left out.
@@ -324,9 +324,9 @@ Partial Public Class Worksheet
                                         ' taken. A district whose county would need an eleventh
                                         ' slot is not added.
                                         For i As Integer = 0 To 9 Step 1
-                                            If cNewCount1(i) = "" OrElse cNewCount1(i).ToUpper.IndexOf(drLocalCodeZipCode("COUNTYNAME").ToString) >= 0 Then
-                                                cNewCount1(i) = drLocalCodeZipCode("COUNTYNAME").ToString
-                                                cNewCount2(i) += GEXDistrictTax.GetRow(j).Cells("A2_A3_A5").Value
+                                            If aCountyName(i) = "" OrElse aCountyName(i).ToUpper.IndexOf(drLocalCodeZipCode("COUNTYNAME").ToString) >= 0 Then
+                                                aCountyName(i) = drLocalCodeZipCode("COUNTYNAME").ToString
+                                                aCountyAmount(i) += GEXDistrictTax.GetRow(j).Cells("A2_A3_A5").Value
                                                 Exit For
                                             End If
                                         Next
@@ -334,9 +334,9 @@ Partial Public Class Worksheet
                                 Else
                                     'TH cac quan ko nam trong thanh pho
                                     For i As Integer = 0 To 9 Step 1
-                                        If cNewCount1(i) = "" Or cNewCount1(i) = strDistrictName Then
-                                            cNewCount1(i) = strDistrictName
-                                            cNewCount2(i) += GEXDistrictTax.GetRow(j).Cells("A2_A3_A5").Value
+                                        If aCountyName(i) = "" Or aCountyName(i) = strDistrictName Then
+                                            aCountyName(i) = strDistrictName
+                                            aCountyAmount(i) += GEXDistrictTax.GetRow(j).Cells("A2_A3_A5").Value
                                             Exit For
                                         End If
                                     Next
@@ -348,12 +348,12 @@ Partial Public Class Worksheet
                             For k As Integer = 0 To GEXSchB.RowCount - 1
                                 ' A county row is filled when its name appears in a collected
                                 ' name, unless that name is part of the sender's district name.
-                                If cNewCount1(i) <> Nothing AndAlso (cNewCount1(i).Contains(GEXSchB.GetRow(k).Cells("COUNTY_NAME").Value.ToString) And strDistName.Contains(cNewCount1(i)) = False) Then
+                                If aCountyName(i) <> Nothing AndAlso (aCountyName(i).Contains(GEXSchB.GetRow(k).Cells("COUNTY_NAME").Value.ToString) And strDistName.Contains(aCountyName(i)) = False) Then
                                     GEXSchB.GetRow(k).BeginEdit()
                                     ' Each county gets 1% of its summed district amount, rounded
                                     ' to a whole number. For example, 12,345.00 gives 123.
                                     ' Math.Round rounds halves to the even number by default.
-                                    GEXSchB.GetRow(k).Cells("AMOUNT").Value = Math.Round(cNewCount2(i) * 0.01, 0)
+                                    GEXSchB.GetRow(k).Cells("AMOUNT").Value = Math.Round(aCountyAmount(i) * 0.01, 0)
                                     GEXSchB.GetRow(k).Cells("SELECT").Value = True
                                 End If
                             Next

@@ -22,7 +22,7 @@ Partial Public Class frmSalesTaxCalculator
     ''' True when the calculator was left by the gallons button: the worksheet goes on to its Fuel
     ''' Purchased tab.
     ''' </summary>
-    Public ReadOnly Property fuelPuchased As Boolean
+    Public ReadOnly Property fuelPurchased As Boolean
         Get
             Return DialogResult = DialogResult.Yes
         End Get
@@ -253,7 +253,7 @@ Partial Public Class frmSalesTaxCalculator
             CalculateGrossSales(19, 18)
             CalculateGrossSales(25, 24)
         End If
-        Puchases_update()
+        Purchases_Update()
     End Sub
 
     Private Sub grdGrossSales_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles grdGrossSales.CellUpdated
@@ -268,7 +268,7 @@ Partial Public Class frmSalesTaxCalculator
         End If
     End Sub
 
-    Private Sub grdVending1_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles grdVending1.CellUpdated, grdVending2.CellUpdated, grdVending3.CellUpdated
+    Private Sub grdVending_CellUpdated(ByVal sender As Object, ByVal e As ColumnActionEventArgs) Handles grdVending1.CellUpdated, grdVending2.CellUpdated, grdVending3.CellUpdated
         CalcTotalGrossSales()
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class frmSalesTaxCalculator
         ClearAmounts(grdVending1, "Amount1", "Amount2", "Amount3")
         ClearAmounts(grdVending2, "Amount")
         ClearAmounts(grdVending3, "Amount")
-        Puchases_update()
+        Purchases_Update()
     End Sub
 
     Private Sub ClearAmounts(ByVal grd As GridEX, ByVal ParamArray aColumns() As String)
@@ -369,7 +369,7 @@ Partial Public Class frmSalesTaxCalculator
     End Sub
 
     Private Sub btnGallons_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGallons.Click
-        ' The figures go to the worksheet as with OK; its Fuel Purchased tab comes next (fuelPuchased).
+        ' The figures go to the worksheet as with OK; its Fuel Purchased tab comes next (fuelPurchased).
         btnOK_Click(sender, e)
     End Sub
 

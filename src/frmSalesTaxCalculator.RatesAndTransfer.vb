@@ -159,7 +159,7 @@ Partial Public Class frmSalesTaxCalculator
     Private Function GetRate(ByVal LocalCode As String, ByVal Type As String) As String
         Dim Rate As String = ""
         Dim tax_rate As String = "TAX_RATE_1"
-        Dim tax_rateExemption As Double = 0
+        Dim dRegularRate As Double = 0
         Dim effectDate As Date
         Dim DistrictName As String = ""
         If (LocalCode Is Nothing) Or (LocalCode = "") Then
@@ -233,14 +233,14 @@ Partial Public Class frmSalesTaxCalculator
                 ' counts as 0.
                 oData = gDBTools.LoadToDataRow("EFFECT", "Rate", "Name='REGULAR' and cDate(BeginDate) <=#" & effectDate & "# and cDate(EndDate)>=#" & effectDate & "#")
                 If Not oData Is Nothing Then
-                    tax_rateExemption = Double.Parse(oData("Rate").ToString)
+                    dRegularRate = Double.Parse(oData("Rate").ToString)
                 End If
                 oData = gDBTools.LoadToDataRow("EFFECT", "Rate", "Name='EXEMPTION' and cDate(BeginDate) <=#" & effectDate & "# and cDate(EndDate)>=#" & effectDate & "#")
                 If Not oData Is Nothing Then
                     If Rate = "" Then
-                        Rate = CStr(tax_rateExemption - Double.Parse(oData("Rate").ToString))
+                        Rate = CStr(dRegularRate - Double.Parse(oData("Rate").ToString))
                     Else
-                        Rate = CStr(Double.Parse(Rate) * 100 + tax_rateExemption - Double.Parse(oData("Rate").ToString))
+                        Rate = CStr(Double.Parse(Rate) * 100 + dRegularRate - Double.Parse(oData("Rate").ToString))
                     End If
                 End If
             Case "EXCISE"
@@ -445,20 +445,20 @@ Partial Public Class frmSalesTaxCalculator
     ''' Row 3 = row 1 amount * row 2 percent / 100, and row 4 = row 1 + row 3. Example: $1,000.00 at
     ''' 7.250% gives $72.50 and $1,072.50.
     ''' </summary>
-    Public Sub Puchases_update()
-        Dim tax_Rate, TaxRateExemption, TaxRate As Double
-        tax_Rate = Double.Parse(grdTotalPurchases.GetRow(2).Cells("Amount").Value.ToString.Replace("%", ""))
+    Public Sub Purchases_Update()
+        Dim dRate, dUseTax, dPurchases As Double
+        dRate = Double.Parse(grdTotalPurchases.GetRow(2).Cells("Amount").Value.ToString.Replace("%", ""))
         ' CDbl reads an amount shown as "($50.00)" as -50.
-        TaxRate = CDbl(grdTotalPurchases.GetRow(1).Cells("Amount").Value.ToString.Replace("$", ""))
-        TaxRateExemption = TaxRate * tax_Rate / 100
+        dPurchases = CDbl(grdTotalPurchases.GetRow(1).Cells("Amount").Value.ToString.Replace("$", ""))
+        dUseTax = dPurchases * dRate / 100
         grdTotalPurchases.GetRow(1).BeginEdit()
-        grdTotalPurchases.GetRow(1).Cells("Amount").Value = Format(TaxRate, "currency")
+        grdTotalPurchases.GetRow(1).Cells("Amount").Value = Format(dPurchases, "currency")
         grdTotalPurchases.GetRow(2).BeginEdit()
-        grdTotalPurchases.GetRow(2).Cells("Amount").Value = Format(tax_Rate, "##0.000") & "%"
+        grdTotalPurchases.GetRow(2).Cells("Amount").Value = Format(dRate, "##0.000") & "%"
         grdTotalPurchases.GetRow(3).BeginEdit()
-        grdTotalPurchases.GetRow(3).Cells("Amount").Value = Format(TaxRateExemption, "currency")
+        grdTotalPurchases.GetRow(3).Cells("Amount").Value = Format(dUseTax, "currency")
         grdTotalPurchases.GetRow(4).BeginEdit()
-        grdTotalPurchases.GetRow(4).Cells("Amount").Value = Format(TaxRateExemption + TaxRate, "currency")
+        grdTotalPurchases.GetRow(4).Cells("Amount").Value = Format(dUseTax + dPurchases, "currency")
         CalcTotalGrossSales()
         grdTotalPurchases.Refresh()
     End Sub
@@ -469,7 +469,7 @@ Partial Public Class frmSalesTaxCalculator
         ' Only edits in column 2 of rows 1 and 2 recompute the purchase totals.
         If intCellIndex <> 2 Then Exit Sub
         If grdTotalPurchases.GetRow.Position = 1 Or grdTotalPurchases.GetRow.Position = 2 Then
-            Puchases_update()
+            Purchases_Update()
         End If
     End Sub
 

@@ -72,10 +72,10 @@ Partial Public Class frmSalesTaxCalculator
             If txt_Other.Lines(index).IndexOf("\") <> -1 Then
                 Dim s As String = ""
                 Dim arrString() As String = txt_Other.Lines(index).Split(CChar("#"))
-                For Each oneLine As String In arrString
-                    Dim arrStringClient() As String = oneLine.Split(CChar("\"))
-                    If arrStringClient(1) = "Stateexcisetax" Then
-                        stateexcisetax = arrStringClient(2)
+                For Each sEntry As String In arrString
+                    Dim aFields() As String = sEntry.Split(CChar("\"))
+                    If aFields(1) = "Stateexcisetax" Then
+                        stateexcisetax = aFields(2)
                     End If
 
                 Next
@@ -103,10 +103,10 @@ Partial Public Class frmSalesTaxCalculator
         If arrStringOther(index).IndexOf("\") <> -1 Then
             Dim s As String = ""
             Dim arrString() As String = arrStringOther(index).Split(CChar("#"))
-            For Each oneLine As String In arrString
-                Dim arrStringClient() As String = oneLine.Split(CChar("\"))
-                If Not arrStringClient(1) = "Stateexcisetax" Then
-                    s += arrStringClient(0) & "\" & arrStringClient(1) & "\" & arrStringClient(2) & "#"
+            For Each sEntry As String In arrString
+                Dim aFields() As String = sEntry.Split(CChar("\"))
+                If Not aFields(1) = "Stateexcisetax" Then
+                    s += aFields(0) & "\" & aFields(1) & "\" & aFields(2) & "#"
                 End If
             Next
             arrStringOther(index) = s.Trim("#"c)
@@ -687,21 +687,21 @@ Partial Public Class frmSalesTaxCalculator
         Dim dTotalTaxRate As Object
         dTotalTaxRate = Double.Parse(grdTotalPurchases.GetRow(2).Cells.Item("Amount").Value.ToString.Replace("%", ""))
 
-        Dim dTotalItemTaxDue, dtotalUsetax As Object
+        Dim dPurchases, dtotalUsetax As Object
         ' Only "$" is stripped before CDbl, which accepts thousands separators and parentheses, so
         ' "$1,234.50" reads as 1234.5 and an amount shown as "($12.00)" as -12.
-        dTotalItemTaxDue = CDbl(grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value.ToString.Replace("$", ""))
+        dPurchases = CDbl(grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value.ToString.Replace("$", ""))
         ' The rate is a percent, so it is divided by 100. For example, 1,000.00 at 7.25 gives
         ' 72.50 use tax and 1,072.50 in total.
-        dtotalUsetax = dTotalItemTaxDue * dTotalTaxRate / 100
+        dtotalUsetax = dPurchases * dTotalTaxRate / 100
         grdTotalPurchases.GetRow(1).BeginEdit()
-        grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value = Format(dTotalItemTaxDue, "currency")
+        grdTotalPurchases.GetRow(1).Cells.Item("Amount").Value = Format(dPurchases, "currency")
 
         grdTotalPurchases.GetRow(3).BeginEdit()
         grdTotalPurchases.GetRow(3).Cells.Item("Amount").Value = Format(dtotalUsetax, "currency")
 
         grdTotalPurchases.GetRow(4).BeginEdit()
-        grdTotalPurchases.GetRow(4).Cells.Item("Amount").Value = Format(dtotalUsetax + dTotalItemTaxDue, "currency")
+        grdTotalPurchases.GetRow(4).Cells.Item("Amount").Value = Format(dtotalUsetax + dPurchases, "currency")
         Dim dMainTaxDue As Object, dMVTaxDue As Double
         ' Row 3 of grdTotalGrossSales is the "1. Total Gross Sales" line in both layouts.
         dMainTaxDue = Math.Round(CDbl(grdTotalGrossSales.GetRow(3).Cells.Item("Amount").Value.ToString.Replace("$", "")))

@@ -21,7 +21,7 @@ Public Class FormsTests
         oMainWorkSheet.SaleTax("LINE50") = 10000
         oMainWorkSheet.Prepayment1st = "0"
         oMainWorkSheet.Prepayment2nd = "0"
-        oMainWorkSheet.MainWorkSheet2PDF(oCalculator)
+        oMainWorkSheet.MainWorkSheet2Calculator(oCalculator)
 
         Dim oPDF As New iSED.QuickPDF2
         oPDF.LoadFromFile(sFileName)
