@@ -45,7 +45,7 @@ Partial Public Class Worksheet
 
         ' The result is calculator field f17 after the supplement and worksheet values have been
         ' applied.
-        Return CDbl(oCalculator("f17"))
+        Return oCalculator("f17")
     End Function
 
     Private Sub chkEnterOnSalesTaxCalc_Click(sender As Object, e As EventArgs) Handles chkEnterOnSalesTaxCalc.Click

@@ -196,8 +196,6 @@ Partial Public Class Worksheet
         oPDF.SetFormFieldValueByTitle("ClientPhone", oHeaderFooter.ClientPhone)
         oPDF.SetFormFieldValueByTitle("ClientFirstPhone", oHeaderFooter.ClientFirstPhone)
         oPDF.SetFormFieldValueByTitle("ClientLastPhone", oHeaderFooter.ClientLastPhone)
-        oPDF.SetFormFieldValueByTitle("ClientFirstPhone", oHeaderFooter.ClientFirstPhone)
-        oPDF.SetFormFieldValueByTitle("ClientLastPhone", oHeaderFooter.ClientLastPhone)
         oPDF.SetFormFieldValueByTitle("ClientFirstFax", oHeaderFooter.ClientFirstFax)
         oPDF.SetFormFieldValueByTitle("ClientLastFax", oHeaderFooter.ClientLastFax)
         oPDF.SetFormFieldValueByTitle("YourSign", oHeaderFooter.YourSign)

@@ -114,7 +114,7 @@ Partial Public Class Worksheet
         End If
 
         ' Blank late months stay blank here, unlike the 501TK count below, which defaults to "0".
-        oMainWorkSheet.LateFilling = IIf(txt_TAXRETURN_MONTH_LATE.Text = "", "", txt_TAXRETURN_MONTH_LATE.Text)
+        oMainWorkSheet.LateFilling = txt_TAXRETURN_MONTH_LATE.Text
         oMainWorkSheet.LateFilling501TK = IIf(txt_TAXRETURN_MONTH_LATE_501TK.Text = "", "0", txt_TAXRETURN_MONTH_LATE_501TK.Text)
 
         If Not isApril01Period Then
@@ -396,7 +396,7 @@ Partial Public Class Worksheet
         If Not TabWorkSheet.TabPages(4).TabVisible Then Exit Sub
         'Lay du lieu tu CSDL khai bao bang MainWorkSheet
 
-        Array.Clear(oMainWorkSheet.SchT, 0, 69)
+        Array.Clear(oMainWorkSheet.SchT, 0, oMainWorkSheet.SchT.Length)
 
         Dim dsrSchT As DataSet
         dsrSchT = oDBTools.LoadToDataset("SCHT", "*", "TAX_RETURN_ID=" & strTAX_RETURN_ID & " order by ORDERID")
@@ -439,9 +439,7 @@ Partial Public Class Worksheet
     ''' other than blank or "0" gives "L". An empty schedule gives "S".
     ''' </summary>
     Private Sub getType531Form()
-        Dim SchA As SchAStruct
-        For Each objectSchA As Object In oMainWorkSheet.SchA
-            SchA = objectSchA
+        For Each SchA As SchAStruct In oMainWorkSheet.SchA
             If (SchA.ColA6A7 <> "") And (SchA.ColA6A7 <> "0") Then
                 Type531Form = "L"
                 Exit Sub

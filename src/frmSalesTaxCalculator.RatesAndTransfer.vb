@@ -464,10 +464,8 @@ Partial Public Class frmSalesTaxCalculator
     End Sub
 
     Private Sub grdTotalPurchases_CellUpdated(ByVal sender As Object, ByVal e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles grdTotalPurchases.CellUpdated
-        Dim intCellIndex As Integer
-        intCellIndex = Me.grdTotalPurchases.Col
         ' Only edits in column 2 of rows 1 and 2 recompute the purchase totals.
-        If intCellIndex <> 2 Then Exit Sub
+        If grdTotalPurchases.Col <> 2 Then Exit Sub
         If grdTotalPurchases.GetRow.Position = 1 Or grdTotalPurchases.GetRow.Position = 2 Then
             Purchases_Update()
         End If

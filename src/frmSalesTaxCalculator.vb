@@ -122,32 +122,32 @@ Partial Public Class frmSalesTaxCalculator
             NewRow.Cells.Item("Description").Value = "Sales"
             ' Each block of five rows starts with a header whose Amount holds the block number as
             ' "01" to "05". SortField keeps a block's rows together.
-            NewRow.Cells.Item("Amount").Value = "0" & CStr(j + 1)
+            NewRow.Cells.Item("Amount").Value = "0" & (j + 1)
             NewRow.Cells.Item("SortField").Value = j + 1
             NewRow = grdSalesTaxCalculator.AddItem
 
             NewRow.BeginEdit()
             NewRow.Cells.Item("Description").Value = "Gross Sales (Tax Included)"
             NewRow.Cells.Item("Amount").Value = "$0.00"
-            NewRow.Cells.Item("SortField").Value = CInt(j + 1)
+            NewRow.Cells.Item("SortField").Value = j + 1
 
             NewRow = grdSalesTaxCalculator.AddItem
             NewRow.BeginEdit()
             NewRow.Cells.Item("Description").Value = "Sales Tax Rate"
             NewRow.Cells.Item("Amount").Value = "0.00"
-            NewRow.Cells.Item("SortField").Value = CInt(j + 1)
+            NewRow.Cells.Item("SortField").Value = j + 1
 
             NewRow = grdSalesTaxCalculator.AddItem
             NewRow.BeginEdit()
             NewRow.Cells.Item("Description").Value = "Sales Tax"
             NewRow.Cells.Item("Amount").Value = "$0.00"
-            NewRow.Cells.Item("SortField").Value = CInt(j + 1)
+            NewRow.Cells.Item("SortField").Value = j + 1
 
             NewRow = grdSalesTaxCalculator.AddItem
             NewRow.BeginEdit()
             NewRow.Cells.Item("Description").Value = "Net Sales (Tax Excluded)"
             NewRow.Cells.Item("Amount").Value = "$0.00"
-            NewRow.Cells.Item("SortField").Value = CInt(j + 1)
+            NewRow.Cells.Item("SortField").Value = j + 1
 
 
         Next

@@ -53,7 +53,7 @@ Public Class ScheduleTests
         Assert.True(CBool(oFirst.Cells("SELECT").Value))
         Dim dPlaced As Double = Double.Parse(oWorksheet.lblTotalSCHB1.Text)
         Assert.True(dPlaced >= 400)
-        Assert.Equal(Double.Parse(oWorksheet.lblTotalSCHB2.Text) + dPlaced, CDbl(oWorksheet.oCalculator("f17")), 2)
+        Assert.Equal(Double.Parse(oWorksheet.lblTotalSCHB2.Text) + dPlaced, oWorksheet.oCalculator("f17"), 2)
         Assert.Contains("01", oDBTools.LoadToDataset("SCHB", "CODE", "TAX_RETURN_ID=3").Tables(0).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
     End Sub
 
