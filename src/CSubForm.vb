@@ -1,6 +1,3 @@
-''' <summary>
-''' Plain record with public fields; each stays Nothing until assigned.
-''' </summary>
 Public Class CSubForm
 
     Public FileName As String

@@ -1,15 +1,8 @@
-''' <summary>
-''' Dim inside a Structure declares Public fields, so every member of these structures is
-''' public.
-''' </summary>
 Public Structure CoverLetterStruct
     Dim vDate As String
     Dim Dear As String
 End Structure
 
-''' <summary>
-''' An unset variable holds 0, which is Monthly.
-''' </summary>
 Public Enum EnumFilingType
     Monthly
     QuarterlyWithoutPrepayment
@@ -37,9 +30,6 @@ Public Structure SchAStruct
     Dim ColA6A7 As String
 End Structure
 
-''' <summary>
-''' Amounts are kept as text that nothing here parses or checks. An unset field is Nothing.
-''' </summary>
 Public Structure SchBStruct
     Dim CODE As String
     Dim Amount As String

@@ -143,7 +143,7 @@ Partial Public Class Worksheet
             Next
             dTotalOther = 0.0
             If oMainWorkSheet.Other.Trim.Length > 1 Then
-                ' Split receives vbCrLf as a String, but the .NET Framework 4.5 Split overloads
+                ' Split receives vbCrLf as a String, but the .NET Framework Split overloads
                 ' take Chars, so only the first character (CR) is used as the separator. Each
                 ' piece can therefore start with an LF, which the Trim calls below remove. Lines
                 ' of one character or fewer after trimming are skipped.
@@ -437,8 +437,8 @@ Partial Public Class Worksheet
                 dLocalTax = 0.0
                 If GEXDistrictTax.RowCount > 0 Then
                     ' Only the first grid row is used, whether or not it is selected. With an
-                    ' empty grid, the code and the name stay "", so the SchA lookup finds no match
-                    ' and the local tax stays 0.
+                    ' empty grid, the code stays "", so the SchA lookup finds no match and the
+                    ' local tax stays 0; sCity keeps what it last held.
                     sCity = GEXDistrictTax.GetRow(0).Cells("DISTRICT_TAX_NAME").Value
                     strLocalCode = GEXDistrictTax.GetRow(0).Cells("LOCAL_CODE_ID").Value
                 End If

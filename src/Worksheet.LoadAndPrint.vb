@@ -6,7 +6,8 @@ Partial Public Class Worksheet
     Private Sub Worksheet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         oDBTools = MainForm.oDBTools
         oPDF = New iSED.QuickPDF2
-        ' The E-file button (hidden by the designer) drops the E-file menu, whose commands now file.
+        ' The E-file button (hidden by the designer) drops the E-file menu, whose commands file
+        ' through the BOE e-file service.
         cmdEfile.Visible = True
         ' So is the last period's box (both sales sheets hold last-period groups).
         chkLastPeriodSaleTax.Visible = True

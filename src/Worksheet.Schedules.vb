@@ -117,7 +117,7 @@ Partial Public Class Worksheet
         dcNHA.ColumnName = "COLUMN0"
         dsScht1.Tables(0).Columns.Add(dcNHA)
         ' Labels are set by position, so the table must hold at least 16 rows in ORDERID order.
-        ' The default build below makes exactly 16: 15 zero rows plus the rate row.
+        ' The default build above makes exactly 16: 15 zero rows plus the rate row.
         dsScht1.Tables(0).Rows(0).Item("COLUMN0") = "1. Total gross sales"
         dsScht1.Tables(0).Rows(1).Item("COLUMN0") = "2. Purchases subject to use tax"
         dsScht1.Tables(0).Rows(2).Item("COLUMN0") = "4. Sales to other retailers for purpose of resale"

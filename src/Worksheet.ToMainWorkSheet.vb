@@ -183,7 +183,7 @@ Partial Public Class Worksheet
 
 #End Region
 
-#Region "Show Fuel Seller"
+#Region "501-TK Gallons"
 
     Private Sub Values501TK2MainWorkSheet()
 

@@ -5,11 +5,6 @@ Partial Public Class Worksheet
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets Handles clauses in other parts of this partial class bind to these controls.
-    ''' Making one a plain field breaks those clauses at compile time. Assigning a new object to a
-    ''' WithEvents field moves its handlers from the old object to the new one.
-    ''' </summary>
     Friend WithEvents UiGroupBox1 As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents lbBusinessName As System.Windows.Forms.Label
     Friend WithEvents lbTelephone As System.Windows.Forms.Label
@@ -162,105 +157,41 @@ Partial Public Class Worksheet
     Friend WithEvents txtTaxAreaSearch As Janus.Windows.GridEX.EditControls.EditBox
 
 #Region "Declarations"
-    ''' <summary>
-    ''' Both names share the type As String, so both start as Nothing rather than an empty string.
-    ''' VB's = operator treats Nothing and "" as equal, but calling a member such as Length on
-    ''' Nothing throws NullReferenceException.
-    ''' </summary>
     Public Period, CodeForm As String
     Private oDBTools As CDBTools
     Private bMoreDistrict As Boolean
     Private bLoaded As Boolean
-    ''' <summary>
-    ''' These are Public, so code outside this form can read or overwrite them at any time. Both
-    ''' start as Nothing until something assigns them.
-    ''' </summary>
     Public strTAX_RETURN_ID, strLOCATION_ID As String
-    ''' <summary>
-    ''' Both are String and start as Nothing.
-    ''' </summary>
     Private strPeriod1, strPeriod2 As String
-    ''' <summary>
-    ''' Starts at 0 and holds whatever count is last assigned. It does not update itself when grid
-    ''' rows are checked or unchecked.
-    ''' </summary>
     Private iNumRowChecked As Integer
-    ''' <summary>
-    ''' Starts as Nothing. Any member access before it is assigned throws NullReferenceException.
-    ''' </summary>
     Public oClient As CClient
-    ''' <summary>
-    ''' Two separate fields of the same type, both Nothing until assigned.
-    ''' </summary>
     Private oTableTAXRETURN, oTableSALETAX As CTable
     Private oControlFunctions, oControlFunctions1, oControlFunctions2 As CControlFunctions
     Public oMainWorkSheet As MainWorkSheet
-    ''' <summary>
-    ''' An array declared without bounds is Nothing, not an empty array. Reading Length or indexing
-    ''' it before it is created with ReDim or assigned an array throws NullReferenceException.
-    ''' </summary>
     Private aQuaterPreriod() As String
     Public Type531Form, FormViewPDFPeriod As String
     Public sMainForm As String
-    ''' <summary>
-    ''' Public, so code outside the form can set or clear this flag as well as this form.
-    ''' </summary>
     Public bGridFuelSellerChanged As Boolean
-    ''' <summary>
-    ''' Private, unlike the fuel-seller flag above. Only this class can change it.
-    ''' </summary>
     Private bGridDataChanged As Boolean
     Private strDEAR, strNGAY As String
-    ''' <summary>
-    ''' A Boolean field starts False until set.
-    ''' </summary>
     Private isNewData As Boolean
-    ''' <summary>
-    ''' Dim at class level declares a Private field, the same as the Private fields around it.
-    ''' </summary>
     Dim bAddNewFS As Boolean
-    ''' <summary>
-    ''' Public and Nothing until assigned. Check it for Nothing before use.
-    ''' </summary>
     Public oCalculator As Calculator
     Public isApril01Period As Boolean
     Public hasSupplementForm As Boolean
     Public calcZipcode As String
-    ''' <summary>
-    ''' A Double field starts at 0 until assigned. Any product taken with it before then is also 0.
-    ''' </summary>
     Private dieselRate As Double
     Private isSectionD_Edit As Boolean
-    ''' <summary>
-    ''' Shared, so one value is shared by every Worksheet instance. Setting it on one open worksheet
-    ''' changes what every other worksheet reads. Each new instance does not reset it.
-    ''' </summary>
     Public Shared isCalcLoad As Boolean
 
-    ''' <summary>
-    ''' Public and Nothing until assigned.
-    ''' </summary>
     Public sLocalCode As String
-    ''' <summary>
-    ''' An Integer field starts at 0. 0 is also a valid index, so an unset value cannot be told
-    ''' apart from a real first position.
-    ''' </summary>
     Public OtherIndex As Integer
 
 
     Private oPDF As iSED.QuickPDF2
-    ''' <summary>
-    ''' Starts as Nothing. Declaring the field does not create or open a connection.
-    ''' </summary>
     Private oCn As System.Data.OleDb.OleDbConnection
     Private oMainForm As CMainForm
-    ''' <summary>
-    ''' Dim at class level makes both fields Private Strings, each Nothing until assigned.
-    ''' </summary>
     Dim sPath, sFileName As String
-    ''' <summary>
-    ''' Public and Nothing until assigned.
-    ''' </summary>
     Public oHeaderFooter As CPdfHeaderFooter
     Public FormID As String
 

@@ -1,7 +1,8 @@
 ' Stand-in for the Microsoft Jet OLE DB provider (an Access .mdb opened through OleDb), which
 ' can't be had here. It runs the program's Access SQL on a SQLite file through Mono.Data.Sqlite:
 ' each statement is rewritten into SQLite's dialect ([T]![C], top N, delete *, #date#, T.* of
-' joined tables named T.COL) and the Access functions iif, mid, instr, len and cDate are served.
+' joined tables named T.COL); the Access functions mid, instr, len and cDate are registered, and
+' iif is SQLite's own.
 Imports System.Text.RegularExpressions
 Imports Mono.Data.Sqlite
 

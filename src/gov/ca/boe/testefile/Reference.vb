@@ -452,8 +452,8 @@ Namespace gov.ca.boe.testefile
         End Property
         
         ''' <summary>
-        ''' ContentType has only SUTEFilingRequest, which is also the unset value, so this element
-        ''' always reads SUTEFilingRequest.
+        ''' The transaction's ID, account and content; left out while Nothing. Its Content enum,
+        ''' ContentType, has only SUTEFilingRequest, so a written Content reads SUTEFilingRequest.
         ''' </summary>
         Public Property TransmissionContent() As TransmissionContentType
             Get

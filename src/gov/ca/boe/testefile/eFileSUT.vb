@@ -1043,8 +1043,8 @@ Public Class PriorPeriodCreditType
 End Class
 
 ''' <summary>
-''' Eligibility answer for one account. Unlike the two other responses, it has no SystemErrorMessage
-''' member.
+''' Eligibility answer for one account. Like SubLocationResponseType, and unlike the filing-period
+''' and filing responses, it has no SystemErrorMessage member.
 ''' </summary>
 <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"), _
  System.SerializableAttribute(), _
@@ -1186,11 +1186,7 @@ Public Class EligibleFilingPeriodType
         End Set
     End Property
 
-    ''' <summary>
-    ''' This property has no access modifier. Visual Basic treats a class property declared this way
-    ''' as Public, so it is serialized like its siblings.
-    ''' </summary>
-    Property TaxPeriodDueDate() As String
+    Public Property TaxPeriodDueDate() As String
         Get
             Return Me.taxPeriodDueDateField
         End Get
@@ -1416,7 +1412,8 @@ Public Class BOEUseType
 End Class
 
 ''' <summary>
-''' Identifies one transaction inside a transmission. The Content member is omitted when Nothing.
+''' Identifies one transaction inside a transmission. TransactionID and AccountNumber are omitted
+''' when Nothing; Content, an enum, is always written.
 ''' </summary>
 <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.4927"), _
  System.SerializableAttribute(), _
