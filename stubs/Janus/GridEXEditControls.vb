@@ -137,8 +137,8 @@ Namespace Janus.Windows.GridEX.EditControls
         Private WithEvents grid As New GridEX
         Private drop As ToolStripDropDown
         Private host As ToolStripControlHost
-        Private val As Object
-        Private busy As Boolean
+        Private currentValue As Object
+        Private settingText As Boolean
 
         Public Event ValueChanged As EventHandler
 
@@ -194,20 +194,20 @@ Namespace Janus.Windows.GridEX.EditControls
         ''' <summary>The value of the chosen row; setting it shows that row's DisplayMember.</summary>
         Public Property Value As Object
             Get
-                Return val
+                Return currentValue
             End Get
             Set(ByVal value As Object)
                 Dim r As GridEXRow = FindRow(ValueMember, value)
-                busy = True
+                settingText = True
                 box.Text = If(r Is Nothing, Convert.ToString(value), Convert.ToString(r.Cells(DisplayMember).Value))
-                busy = False
+                settingText = False
                 SetVal(value)
             End Set
         End Property
 
         Public Property SelectedIndex As Integer
             Get
-                Dim r As GridEXRow = FindRow(ValueMember, val)
+                Dim r As GridEXRow = FindRow(ValueMember, currentValue)
                 Return If(r Is Nothing, -1, r.Position)
             End Get
             Set(ByVal value As Integer)
@@ -218,7 +218,7 @@ Namespace Janus.Windows.GridEX.EditControls
         ''' <summary>The data row of the chosen row (a DataRow), or Nothing.</summary>
         Public Property SelectedItem As Object
             Get
-                Dim r As GridEXRow = FindRow(ValueMember, val)
+                Dim r As GridEXRow = FindRow(ValueMember, currentValue)
                 Return If(r Is Nothing, Nothing, r.DataRow)
             End Get
             Set(ByVal value As Object)
@@ -235,14 +235,14 @@ Namespace Janus.Windows.GridEX.EditControls
         End Function
 
         Private Sub SetVal(ByVal v As Object)
-            If Object.Equals(v, val) Then Exit Sub
-            val = v
+            If Object.Equals(v, currentValue) Then Exit Sub
+            currentValue = v
             RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Sub
 
         Private Sub box_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles box.TextChanged
             OnTextChanged(e)
-            If busy Then Exit Sub
+            If settingText Then Exit Sub
             Dim r As GridEXRow = FindRow(DisplayMember, box.Text)
             SetVal(If(r Is Nothing, Nothing, r.Cells(ValueMember).Value))
         End Sub

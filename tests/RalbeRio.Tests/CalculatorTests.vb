@@ -46,7 +46,7 @@ Public Class CalculatorTests
     End Sub
 
     <Fact>
-    Public Sub AmountsTypedWithPlusAndMinusAreAddedUp()
+    Public Sub AmountsTypedWithPlusAreAddedUp()
         Dim sSeen As String = ""
         WhenShown(Of RalbeRio.frmSalesTaxCalculator)(Sub(f)
                                                          EditCell(f.grdGrossSales, 8, 2, "200")
@@ -65,12 +65,10 @@ Public Class CalculatorTests
     <Fact>
     Public Sub FromTheWorksheetTheTotalsGoToTheSalesSheetAndAreSaved()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("1", "Jul-Sep")
-        Dim bExcluded As Boolean
-        LastMessage = ""
         WhenShown(Of RalbeRio.frmSalesTaxCalculator)(Sub(f)
                                                          EditCell(f.grdGrossSales, 3, 2, "10950")
                                                          EditCell(f.grdTotalPurchases, 1, 2, "500")
-                                                         f.chkExcluded.Checked = bExcluded
+                                                         f.chkExcluded.Checked = False
                                                          f.btnOK.PerformClick()
                                                      End Sub)
         Raise(oWorksheet.chkEnterOnSalesTaxCalc, "OnClick")

@@ -16,8 +16,8 @@ Public Class DBToolsTests
 
     <Fact>
     Public Sub LocalCodeOfTheQuarterIsPickedByIifMidInstrLen()
-        Dim hq As String = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-" & "2" & "')-3,3))"
-        Dim dt As DataTable = oDBTools.LoadToDataset("LOCATION", hq & " as LOCAL_CODE, LOCATION_ID", "LOCATION_ID in (4,5) order by LOCATION_ID").Tables(0)
+        Dim sLocalCode As String = "iif(len(LOCATION.LOCAL_CODE)<=3,LOCATION.LOCAL_CODE,mid(LOCATION.LOCAL_CODE,instr(1,LOCATION.LOCAL_CODE,'-2')-3,3))"
+        Dim dt As DataTable = oDBTools.LoadToDataset("LOCATION", sLocalCode & " as LOCAL_CODE, LOCATION_ID", "LOCATION_ID in (4,5) order by LOCATION_ID").Tables(0)
         Assert.Equal("011", dt.Rows(0)("LOCAL_CODE"))
         Assert.Equal("013", dt.Rows(1)("LOCAL_CODE"))
     End Sub

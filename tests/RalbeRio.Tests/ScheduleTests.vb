@@ -101,7 +101,7 @@ Public Class ScheduleTests
     End Sub
 
     <Fact>
-    Public Sub FuelSuppliersAreAddedUpdatedAndDeleted()
+    Public Sub FuelSuppliersAreAddedAndDeleted()
         Dim oWorksheet As RalbeRio.Worksheet = OpenWorksheet("2", "January")
         oWorksheet.TabWorkSheet.SelectedIndex = 1
         Dim nBefore As Integer = oWorksheet.GEXFuelSeller.RowCount
