@@ -67,19 +67,19 @@ Partial Class Worksheet
         Me.ExplorerBarContainerControl4 = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
         Me.txt_TAXRETURN_MONTH_LATE_501TK = New Janus.Windows.GridEX.EditControls.NumericEditBox
         Me.Label62 = New System.Windows.Forms.Label
-        Me.excConditionName = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
+        Me.excDistrictCode = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
         Me.lbDistrictTaxArea = New System.Windows.Forms.Label
         Me.cmbLocalCode = New Janus.Windows.GridEX.EditControls.MultiColumnCombo
         Me.Label9 = New System.Windows.Forms.Label
-        Me.lblName = New System.Windows.Forms.Label
+        Me.lblDistrictCode = New System.Windows.Forms.Label
         Me.ExplorerBarContainerControl2 = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
         Me.txtA6A7 = New Janus.Windows.GridEX.EditControls.NumericEditBox
         Me.txtA5 = New Janus.Windows.GridEX.EditControls.NumericEditBox
-        Me.lblValue1 = New System.Windows.Forms.Label
-        Me.lblValue2 = New System.Windows.Forms.Label
+        Me.lblA5 = New System.Windows.Forms.Label
+        Me.lblA6A7 = New System.Windows.Forms.Label
         Me.ExplorerBarContainerControl1 = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
         Me.GEXSchT2 = New Janus.Windows.GridEX.GridEX
-        Me.excConditionCriteria = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
+        Me.excSchT1 = New Janus.Windows.ExplorerBar.ExplorerBarContainerControl
         Me.GEXSchT1 = New Janus.Windows.GridEX.GridEX
         Me.UiGroupBox1 = New Janus.Windows.EditControls.UIGroupBox
         Me.fraHelpEFilingReport = New Janus.Windows.EditControls.UIGroupBox
@@ -299,12 +299,12 @@ Partial Class Worksheet
         CType(Me.TopRebar1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ExplorerBarContainerControl3.SuspendLayout()
         Me.ExplorerBarContainerControl4.SuspendLayout()
-        Me.excConditionName.SuspendLayout()
+        Me.excDistrictCode.SuspendLayout()
         CType(Me.cmbLocalCode, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ExplorerBarContainerControl2.SuspendLayout()
         Me.ExplorerBarContainerControl1.SuspendLayout()
         CType(Me.GEXSchT2, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.excConditionCriteria.SuspendLayout()
+        Me.excSchT1.SuspendLayout()
         CType(Me.GEXSchT1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.UiGroupBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.UiGroupBox1.SuspendLayout()

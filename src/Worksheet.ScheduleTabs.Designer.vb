@@ -219,12 +219,12 @@ Partial Class Worksheet
         Me.ExplorerBar3.BackgroundFormatStyle.BackgroundThemeStyle = Janus.Windows.ExplorerBar.BackgroundThemeStyle.List
         Me.ExplorerBar3.BackgroundThemeStyle = Janus.Windows.ExplorerBar.BackgroundThemeStyle.List
         Me.ExplorerBar3.Controls.Add(Me.cmdAddDistrictTax)
-        Me.ExplorerBar3.Controls.Add(Me.excConditionName)
+        Me.ExplorerBar3.Controls.Add(Me.excDistrictCode)
         Me.ExplorerBar3.Controls.Add(Me.ExplorerBarContainerControl2)
         Me.ExplorerBar3.Controls.Add(Me.fraNote1)
         Me.ExplorerBar3.Controls.Add(Me.fraNote2)
         ExplorerBarGroup4.Container = True
-        ExplorerBarGroup4.ContainerControl = Me.excConditionName
+        ExplorerBarGroup4.ContainerControl = Me.excDistrictCode
         ExplorerBarGroup4.ContainerHeight = 61
         ExplorerBarGroup4.Expandable = False
         ExplorerBarGroup4.Key = "Group1"
@@ -750,9 +750,9 @@ Partial Class Worksheet
         Me.ExplorerBar1.BackgroundFormatStyle.BackgroundThemeStyle = Janus.Windows.ExplorerBar.BackgroundThemeStyle.List
         Me.ExplorerBar1.BackgroundThemeStyle = Janus.Windows.ExplorerBar.BackgroundThemeStyle.List
         Me.ExplorerBar1.ColumnSeparation = 0
-        Me.ExplorerBar1.Controls.Add(Me.excConditionCriteria)
+        Me.ExplorerBar1.Controls.Add(Me.excSchT1)
         ExplorerBarGroup7.Container = True
-        ExplorerBarGroup7.ContainerControl = Me.excConditionCriteria
+        ExplorerBarGroup7.ContainerControl = Me.excSchT1
         ExplorerBarGroup7.ContainerHeight = 446
         ExplorerBarGroup7.Expandable = False
         ExplorerBarGroup7.Key = "Group2"

@@ -17,16 +17,16 @@ Partial Class Worksheet
         Me.Label62.TabIndex = 0
         Me.Label62.Text = "How Many Months Late Filing Payment ( 501-TK ) :"
         '
-        'excConditionName
+        'excDistrictCode
         '
-        Me.excConditionName.Controls.Add(Me.lbDistrictTaxArea)
-        Me.excConditionName.Controls.Add(Me.cmbLocalCode)
-        Me.excConditionName.Controls.Add(Me.Label9)
-        Me.excConditionName.Controls.Add(Me.lblName)
-        Me.excConditionName.Location = New System.Drawing.Point(8, 27)
-        Me.excConditionName.Name = "excConditionName"
-        Me.excConditionName.Size = New System.Drawing.Size(270, 60)
-        Me.excConditionName.TabIndex = 1
+        Me.excDistrictCode.Controls.Add(Me.lbDistrictTaxArea)
+        Me.excDistrictCode.Controls.Add(Me.cmbLocalCode)
+        Me.excDistrictCode.Controls.Add(Me.Label9)
+        Me.excDistrictCode.Controls.Add(Me.lblDistrictCode)
+        Me.excDistrictCode.Location = New System.Drawing.Point(8, 27)
+        Me.excDistrictCode.Name = "excDistrictCode"
+        Me.excDistrictCode.Size = New System.Drawing.Size(270, 60)
+        Me.excDistrictCode.TabIndex = 1
         '
         'lbDistrictTaxArea
         '
@@ -63,22 +63,22 @@ Partial Class Worksheet
         Me.Label9.TabIndex = 37
         Me.Label9.Text = "Area :"
         '
-        'lblName
+        'lblDistrictCode
         '
-        Me.lblName.AutoSize = True
-        Me.lblName.BackColor = System.Drawing.Color.Transparent
-        Me.lblName.Location = New System.Drawing.Point(8, 3)
-        Me.lblName.Name = "lblName"
-        Me.lblName.Size = New System.Drawing.Size(122, 13)
-        Me.lblName.TabIndex = 4
-        Me.lblName.Text = "Enter District Tax Code:"
+        Me.lblDistrictCode.AutoSize = True
+        Me.lblDistrictCode.BackColor = System.Drawing.Color.Transparent
+        Me.lblDistrictCode.Location = New System.Drawing.Point(8, 3)
+        Me.lblDistrictCode.Name = "lblDistrictCode"
+        Me.lblDistrictCode.Size = New System.Drawing.Size(122, 13)
+        Me.lblDistrictCode.TabIndex = 4
+        Me.lblDistrictCode.Text = "Enter District Tax Code:"
         '
         'ExplorerBarContainerControl2
         '
         Me.ExplorerBarContainerControl2.Controls.Add(Me.txtA6A7)
         Me.ExplorerBarContainerControl2.Controls.Add(Me.txtA5)
-        Me.ExplorerBarContainerControl2.Controls.Add(Me.lblValue1)
-        Me.ExplorerBarContainerControl2.Controls.Add(Me.lblValue2)
+        Me.ExplorerBarContainerControl2.Controls.Add(Me.lblA5)
+        Me.ExplorerBarContainerControl2.Controls.Add(Me.lblA6A7)
         Me.ExplorerBarContainerControl2.Location = New System.Drawing.Point(8, 114)
         Me.ExplorerBarContainerControl2.Name = "ExplorerBarContainerControl2"
         Me.ExplorerBarContainerControl2.Size = New System.Drawing.Size(270, 74)
@@ -114,23 +114,23 @@ Partial Class Worksheet
         Me.txtA5.ValueType = Janus.Windows.GridEX.NumericEditValueType.UInt32
         Me.txtA5.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
-        'lblValue1
+        'lblA5
         '
-        Me.lblValue1.BackColor = System.Drawing.Color.Transparent
-        Me.lblValue1.Location = New System.Drawing.Point(8, 9)
-        Me.lblValue1.Name = "lblValue1"
-        Me.lblValue1.Size = New System.Drawing.Size(103, 26)
-        Me.lblValue1.TabIndex = 4
-        Me.lblValue1.Text = "Allocate sales to correct district(s)"
+        Me.lblA5.BackColor = System.Drawing.Color.Transparent
+        Me.lblA5.Location = New System.Drawing.Point(8, 9)
+        Me.lblA5.Name = "lblA5"
+        Me.lblA5.Size = New System.Drawing.Size(103, 26)
+        Me.lblA5.TabIndex = 4
+        Me.lblA5.Text = "Allocate sales to correct district(s)"
         '
-        'lblValue2
+        'lblA6A7
         '
-        Me.lblValue2.BackColor = System.Drawing.Color.Transparent
-        Me.lblValue2.Location = New System.Drawing.Point(8, 40)
-        Me.lblValue2.Name = "lblValue2"
-        Me.lblValue2.Size = New System.Drawing.Size(89, 31)
-        Me.lblValue2.TabIndex = 4
-        Me.lblValue2.Text = "Column A6/A7 :   (Adjustments)"
+        Me.lblA6A7.BackColor = System.Drawing.Color.Transparent
+        Me.lblA6A7.Location = New System.Drawing.Point(8, 40)
+        Me.lblA6A7.Name = "lblA6A7"
+        Me.lblA6A7.Size = New System.Drawing.Size(89, 31)
+        Me.lblA6A7.TabIndex = 4
+        Me.lblA6A7.Text = "Column A6/A7 :   (Adjustments)"
         '
         'ExplorerBarContainerControl1
         '
@@ -161,16 +161,16 @@ Partial Class Worksheet
         Me.GEXSchT2.TabIndex = 22
         Me.GEXSchT2.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
         '
-        'excConditionCriteria
+        'excSchT1
         '
-        Me.excConditionCriteria.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.excSchT1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
-        Me.excConditionCriteria.Controls.Add(Me.GEXSchT1)
-        Me.excConditionCriteria.Location = New System.Drawing.Point(8, 27)
-        Me.excConditionCriteria.Name = "excConditionCriteria"
-        Me.excConditionCriteria.Size = New System.Drawing.Size(464, 445)
-        Me.excConditionCriteria.TabIndex = 2
+        Me.excSchT1.Controls.Add(Me.GEXSchT1)
+        Me.excSchT1.Location = New System.Drawing.Point(8, 27)
+        Me.excSchT1.Name = "excSchT1"
+        Me.excSchT1.Size = New System.Drawing.Size(464, 445)
+        Me.excSchT1.TabIndex = 2
         '
         'GEXSchT1
         '

@@ -31,7 +31,7 @@ Partial Public Class Worksheet
     Friend WithEvents NGAY As Janus.Windows.CalendarCombo.CalendarCombo
     Friend WithEvents DEAR As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents ExplorerBar1 As Janus.Windows.ExplorerBar.ExplorerBar
-    Friend WithEvents excConditionCriteria As Janus.Windows.ExplorerBar.ExplorerBarContainerControl
+    Friend WithEvents excSchT1 As Janus.Windows.ExplorerBar.ExplorerBarContainerControl
     Friend WithEvents txtConditionName As Janus.Windows.GridEX.EditControls.EditBox
     Friend WithEvents UiTab1 As Janus.Windows.UI.Tab.UITab
     Friend WithEvents fontPage As Janus.Windows.UI.Tab.UITabPage
@@ -61,11 +61,11 @@ Partial Public Class Worksheet
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents GEXDistrictTax As Janus.Windows.GridEX.GridEX
     Friend WithEvents ExplorerBar3 As Janus.Windows.ExplorerBar.ExplorerBar
-    Friend WithEvents excConditionName As Janus.Windows.ExplorerBar.ExplorerBarContainerControl
-    Friend WithEvents lblName As System.Windows.Forms.Label
+    Friend WithEvents excDistrictCode As Janus.Windows.ExplorerBar.ExplorerBarContainerControl
+    Friend WithEvents lblDistrictCode As System.Windows.Forms.Label
     Friend WithEvents ExplorerBarContainerControl2 As Janus.Windows.ExplorerBar.ExplorerBarContainerControl
-    Friend WithEvents lblValue1 As System.Windows.Forms.Label
-    Friend WithEvents lblValue2 As System.Windows.Forms.Label
+    Friend WithEvents lblA5 As System.Windows.Forms.Label
+    Friend WithEvents lblA6A7 As System.Windows.Forms.Label
     Friend WithEvents UGB_PAYMENT_OPTION_1ST_2 As Janus.Windows.EditControls.UIRadioButton
     Friend WithEvents UGB_PAYMENT_OPTION_1ST_1 As Janus.Windows.EditControls.UIRadioButton
     Friend WithEvents Label99 As System.Windows.Forms.Label

@@ -369,8 +369,8 @@ Partial Public Class frmSalesTaxCalculator
             Else
                 ' Deletes from the last row down to row 17, so the indexes still to be visited do
                 ' not shift.
-                For index As Integer = grdGrossSales.RowCount - 1 To 17 Step -1
-                    grdGrossSales.GetRow(index).Delete()
+                For iRow As Integer = grdGrossSales.RowCount - 1 To 17 Step -1
+                    grdGrossSales.GetRow(iRow).Delete()
                 Next
             End If
             grdGrossSales.Focus()
