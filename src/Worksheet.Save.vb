@@ -90,17 +90,17 @@ Partial Public Class Worksheet
     End Sub
 
     Private Function HasChanged() As Boolean
-        Dim sPaymentOption0 As String
-        Dim sPaymentOption1 As String
+        Dim sPaymentOption1st As String
+        Dim sPaymentOption2nd As String
         ' Check control data
         HasChanged = oDBTools.HasChange(UiGroupBox1, "TAXRETURN")
         HasChanged = HasChanged Or oDBTools.HasChange(UITPSalesTax, "SALETAX")
         HasChanged = HasChanged Or bGridDataChanged
         HasChanged = HasChanged Or strDEAR <> DEAR.Text Or strNGAY <> NGAY.Text
-        sPaymentOption0 = IIf(UGB_PAYMENT_OPTION_1ST_1.Checked, "1", "2")
-        sPaymentOption1 = IIf(UGB_PAYMENT_OPTION_2ND_1.Checked, "1", "2")
-        HasChanged = HasChanged Or oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue <> sPaymentOption0
-        HasChanged = HasChanged Or oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue <> sPaymentOption1
+        sPaymentOption1st = IIf(UGB_PAYMENT_OPTION_1ST_1.Checked, "1", "2")
+        sPaymentOption2nd = IIf(UGB_PAYMENT_OPTION_2ND_1.Checked, "1", "2")
+        HasChanged = HasChanged Or oTableTAXRETURN("PAYMENT_OPTION_1ST").FieldValue <> sPaymentOption1st
+        HasChanged = HasChanged Or oTableTAXRETURN("PAYMENT_OPTION_2ND").FieldValue <> sPaymentOption2nd
         HasChanged = HasChanged Or bAddNewFS
 
 
@@ -297,7 +297,7 @@ Partial Public Class Worksheet
             Values501TK2MainWorkSheet()
             SchA2MainWorkSheet()
             SchC2MainWorkSheet()
-            SchB2Mainworksheet()
+            SchB2MainWorkSheet()
             SchT2MainWorkSheet()
             CoverLetter2MainWorkSheet()
         End If

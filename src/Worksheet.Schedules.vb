@@ -86,11 +86,11 @@ Partial Public Class Worksheet
                 drScht1("COLUMNC") = 0
                 dsScht1.Tables(0).Rows.Add(drScht1)
             Next
-            Dim drScht6 As DataRow = dsScht1.Tables(0).NewRow()
-            drScht6("COLUMNA") = "0.06"
-            drScht6("COLUMNB") = "0.06"
-            drScht6("COLUMNC") = "0.0575"
-            dsScht1.Tables(0).Rows.Add(drScht6)
+            Dim drRateRow As DataRow = dsScht1.Tables(0).NewRow()
+            drRateRow("COLUMNA") = "0.06"
+            drRateRow("COLUMNB") = "0.06"
+            drRateRow("COLUMNC") = "0.0575"
+            dsScht1.Tables(0).Rows.Add(drRateRow)
         End If
         Dim dsScht2 As DataSet = oDBTools.LoadToDataset("SCHT", "ORDERID,COLUMNA,COLUMNB,COLUMNC", "TAX_RETURN_ID=" & sTAX_RETURN_ID & " and ORDERID>200 order by ORDERID")
         If dsScht2.Tables(0).Rows.Count = 0 Then
@@ -105,17 +105,17 @@ Partial Public Class Worksheet
                 drScht("COLUMNC") = 0
                 dsScht2.Tables(0).Rows.Add(drScht)
             Next
-            Dim drScht6 As DataRow = dsScht2.Tables(0).NewRow()
-            drScht6("COLUMNA") = "0.875"
-            drScht6("COLUMNB") = "0.8333"
-            drScht6("COLUMNC") = "0.8261"
-            dsScht2.Tables(0).Rows.Add(drScht6)
+            Dim drFactorRow As DataRow = dsScht2.Tables(0).NewRow()
+            drFactorRow("COLUMNA") = "0.875"
+            drFactorRow("COLUMNB") = "0.8333"
+            drFactorRow("COLUMNC") = "0.8261"
+            dsScht2.Tables(0).Rows.Add(drFactorRow)
         End If
-        Dim dcNHA As New DataColumn
-        Dim dc1 As New DataColumn
-        dcNHA.DataType = Type.GetType("System.String")
-        dcNHA.ColumnName = "COLUMN0"
-        dsScht1.Tables(0).Columns.Add(dcNHA)
+        Dim dcLabel1 As New DataColumn
+        Dim dcLabel2 As New DataColumn
+        dcLabel1.DataType = Type.GetType("System.String")
+        dcLabel1.ColumnName = "COLUMN0"
+        dsScht1.Tables(0).Columns.Add(dcLabel1)
         ' Labels are set by position, so the table must hold at least 16 rows in ORDERID order.
         ' The default build above makes exactly 16: 15 zero rows plus the rate row.
         dsScht1.Tables(0).Rows(0).Item("COLUMN0") = "1. Total gross sales"
@@ -135,9 +135,9 @@ Partial Public Class Worksheet
         dsScht1.Tables(0).Rows(14).Item("COLUMN0") = "    (f) Other (clearly explain)"
         dsScht1.Tables(0).Rows(15).Item("COLUMN0") = "STATE TAX RATE"
 
-        dc1.DataType = Type.GetType("System.String")
-        dc1.ColumnName = "COLUMN0"
-        dsScht2.Tables(0).Columns.Add(dc1)
+        dcLabel2.DataType = Type.GetType("System.String")
+        dcLabel2.ColumnName = "COLUMN0"
+        dsScht2.Tables(0).Columns.Add(dcLabel2)
         ' Labels are set by position, so at least 7 rows are needed. The default build makes 6
         ' exemption rows plus the factor row.
         dsScht2.Tables(0).Rows(0).Item("COLUMN0") = "10.(e)(1) Manufacturing Equipment Exemption"

@@ -368,7 +368,7 @@ Partial Public Class Worksheet
 #End Region
 
 #Region "Schedule B"
-    Private Sub SchB2Mainworksheet()
+    Private Sub SchB2MainWorkSheet()
         'Schedule B
         'Lay du lieu tu CSDL khai bao bang MainWorkSheet
         If Not TabWorkSheet.TabPages(3).TabVisible Then Exit Sub
